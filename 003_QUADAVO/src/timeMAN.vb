@@ -1,0 +1,47 @@
+Imports BEST_LIB
+
+
+Public Class timeMAN
+    Dim locDATA As Date
+
+    Public Sub New()
+
+        ' Chiamata richiesta da Progettazione Windows Form.
+        InitializeComponent()
+
+        pollTIME()
+        Label1.Text = locDATA.ToString
+        ' The device clock is set as soon as the dialog is built.
+        setTIME()
+    End Sub
+
+    Public Sub pollTIME()
+
+    End Sub
+
+    Public Sub tellOK()
+        MsgBox(GetMess(127), vbInformation)
+    End Sub
+
+    Public Sub AlertData()
+        If MsgBox(GetMess(128), vbYesNo + vbCritical + vbQuestion) = vbYes Then
+
+            setTIME()
+        End If
+    End Sub
+
+    Public Sub setTIME()
+        ' Eight bytes, indices 0 to 7; DayOfWeek gives 0 for Sunday through 6 for Saturday.
+        Dim arr(7) As Byte
+        arr(0) = Now.Second
+        arr(1) = Now.Minute
+        arr(2) = Now.Hour
+        arr(3) = Now.DayOfWeek
+        arr(4) = Now.Day
+        arr(5) = Now.Month
+        ' The year fills the last two bytes, in the order convNUM returns them.
+        Array.Copy(convNUM(Now.Year), 0, arr, 6, 2)
+        UsbManager.send_to_usb(33, arr)
+    End Sub
+
+End Class
