@@ -19,8 +19,8 @@ Module Terminal
     End Enum
 
 
-    Dim venID As String
-    Dim prodID As String
+    Friend venID As String
+    Friend prodID As String
 
     Public Sub USB_INIT(ByVal _venID As String, ByVal _prodID As String)
         venID = _venID

@@ -36,6 +36,8 @@ Public Class USB_CTL
         RX_WAIT
         RX_TIMEOUT
         RX_OTHER
+        USB_RX_OK = RX_OK
+        USB_RX_COMPLETED = RX_OK
     End Enum
 
     Dim rxSTAT As USB_RX_STATE

@@ -1,0 +1,8 @@
+#!/bin/bash
+# Builds every part and runs all tests (needs a display in DISPLAY; .ci/run starts Xvfb).
+set -euo pipefail
+cd "$(dirname "$0")"
+mkdir -p .bin && ln -sf "$(command -v ffmpeg)" .bin/ffmpeg.exe
+dotnet build QUADAVO.slnx
+PATH="$PWD/.bin:$PATH" MONO_IOMAP=all mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
+    tests/bin/Debug/net48/tests.dll --noresult
