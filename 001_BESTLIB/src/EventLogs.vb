@@ -1,7 +1,7 @@
 Imports USB_LIB.USB_FUNC
 Imports System.Text
 
-Public Module EventLogs
+Public Module logs
 
     'tipo che definisce i tipi di log
     Public Enum LogType As Byte
@@ -176,7 +176,8 @@ Public Module EventLogs
             Return timestamp
         End Function
 
-        Public Function get_log_desc() As String()
+        Public ReadOnly Property log_desc() As String()
+            Get
             Dim desc(3) As String
             If type = LogType.LOG_LAST Then
                 desc(0) = Funzioni.log_desc(type)
@@ -192,12 +193,14 @@ Public Module EventLogs
                 desc(3) = String.Format("0x{0}{1}", Hex(payload(1)).PadLeft(2, "0"c), Hex(payload(0)).PadLeft(2, "0"c))
             End If
             Return desc
-        End Function
+            End Get
+        End Property
 
         ''' <summary>
-        ''' Same columns as get_log_desc plus the stored description as a fifth column.
+        ''' Same columns as log_desc plus the stored description as a fifth column.
         ''' </summary>
-        Public Function get_log_desc_nuovo() As String()
+        Public ReadOnly Property log_desc_nuovo() As String()
+            Get
             Dim desc(4) As String
             If type = LogType.LOG_LAST Then
                 desc(0) = Funzioni.log_desc(type)
@@ -213,7 +216,8 @@ Public Module EventLogs
                 desc(4) = descrizione
             End If
             Return desc
-        End Function
+            End Get
+        End Property
 
         ''' <summary>
         ''' funzione che decompila campo busid dalla struct del log

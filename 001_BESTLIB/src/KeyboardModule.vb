@@ -4,14 +4,14 @@ Imports System.Xml
 Imports BEST_LIB.Funzioni
 Imports System.BitConverter
 
-Public Module KeyboardModule
+Public Module kbd
 
-    Public Structure KeyboardConfig
+    Public Structure tKBD
 
 #Region "VAR"
 
-        Private keys As List(Of tKey)
-        Private ID As String 'HwID
+        Public keys As List(Of tKey)
+        Private hwID As String 'HwID
         Private bus_id As String 'BUS_ID
         Public name As String 'Name
         Public type As KbdType 'Type
@@ -92,8 +92,8 @@ Public Module KeyboardModule
         Public Function get_description() As String
             Dim s As New StringBuilder
             s.AppendLine(String.Format("{0}: {1}", GetMess(154), name))
-            s.AppendLine(String.Format("{0}: {1}", GetMess(227), get_bus))
-            s.AppendLine(String.Format("{0}: {1}", GetMess(160), get_id))
+            s.AppendLine(String.Format("{0}: {1}", GetMess(227), bus))
+            s.AppendLine(String.Format("{0}: {1}", GetMess(160), id))
             If checkMIC Then
                 s.AppendLine(String.Format("{0}: {1}", GetMess(231), GetMess(192)))
             Else
@@ -160,7 +160,7 @@ Public Module KeyboardModule
         End Function
 
         Public Sub set_hwid(ByVal _hwid As String)
-            ID = _hwid
+            hwID = _hwid
         End Sub
 
         Public Sub set_name(ByVal _name As String)
@@ -171,9 +171,11 @@ Public Module KeyboardModule
             Return name
         End Function
 
-        Public Function get_busid() As String
-            Return bus_id
-        End Function
+        Public ReadOnly Property busid() As String
+            Get
+                Return bus_id
+            End Get
+        End Property
 
         ''' <summary>
         ''' Copies the given keys into the existing list, which must already have been created by a
@@ -216,23 +218,31 @@ Public Module KeyboardModule
             Return checkMIC
         End Function
 
-        Public Sub set_id(ByVal _id As String)
+        Public Property id() As String
             ' bus_id always has the form "bus.id". This and the setters and getters below index
             ' the part after the dot, so bus_id must already contain a dot.
-            bus_id = bus_id.Split(".")(0) & "." & _id
-        End Sub
+            Set(ByVal _id As String)
+                bus_id = bus_id.Split(".")(0) & "." & _id
+            End Set
+            Get
+                Return bus_id.Split(".")(1)
+            End Get
+        End Property
 
-        Public Sub set_bus(ByVal _bus As String)
-            bus_id = _bus & "." & bus_id.Split(".")(1)
-        End Sub
+        Public Property bus() As String
+            Set(ByVal _bus As String)
+                bus_id = _bus & "." & bus_id.Split(".")(1)
+            End Set
+            Get
+                Return bus_id.Split(".")(0)
+            End Get
+        End Property
 
-        Public Function get_bus() As String
-            Return bus_id.Split(".")(0)
-        End Function
-
-        Public Function get_id() As String
-            Return bus_id.Split(".")(1)
-        End Function
+        Public ReadOnly Property number_of_keys() As Integer
+            Get
+                Return keys.Count
+            End Get
+        End Property
 
         ''' <summary>
         ''' key_id must be an existing index. The key is replaced in place, so the list length stays
@@ -288,8 +298,8 @@ Public Module KeyboardModule
             End Select
             init_keys()
         End Sub
-        Public Sub load_from_other_kbd(ByVal k As KeyboardConfig)
-            ID = k.ID
+        Public Sub load_from_other_kbd(ByVal k As tKBD)
+            hwID = k.hwID
             bus_id = k.bus_id
             name = k.name
             checkMIC = k.checkMIC
@@ -428,7 +438,7 @@ Public Module KeyboardModule
             writer.WriteEndElement()
 
             writer.WriteStartElement("HwID")
-            writer.WriteString(ID)
+            writer.WriteString(hwID)
             writer.WriteEndElement()
             'end element
             writer.WriteEndElement()

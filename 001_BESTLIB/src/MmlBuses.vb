@@ -1,10 +1,10 @@
 Imports System.Text
 Imports System.Xml
 
-Public Module MmlBuses
+Public Module mml
 
     ' Struttura per la configurazione di una MicroLine
-    Public Structure MmlBus
+    Public Structure tMML
         Public name As String           ' Etichetta del dispositivo
         Public slotZac As String        ' Slot di appartenenza della ZAC Master
         Public fakeBus As String        ' Busid logico assegnato

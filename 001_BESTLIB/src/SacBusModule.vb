@@ -1,8 +1,8 @@
 Imports System.Xml
 
-Public Module SacBusModule
+Public Module sac
 
-    Public Structure SacBusEntry
+    Public Structure tSAC
         Public id As String
         Public name As String
         Public slotZac As String

@@ -1,6 +1,6 @@
 Imports System.Xml
 
-Public Module SdCardModule
+Public Module sd
 
     Public Structure SdCardStorage
         Public SLU_WAVE_REPO As tREPO
@@ -95,7 +95,8 @@ Public Module SdCardModule
             Return BEST_H.RepoType.REPO_ERROR
         End Function
 
-        Public Function get_valid_id() As Integer
+        Public ReadOnly Property valid_id() As Integer
+            Get
             Dim id As Integer
 
             id = 0
@@ -110,7 +111,8 @@ Public Module SdCardModule
 
             Return -1
 
-        End Function
+            End Get
+        End Property
 
         Public Sub init(_type As BEST_H.RepoType)
             Me.type = _type
@@ -130,6 +132,35 @@ Public Module SdCardModule
             Me.fileTABLE.Remove(mnemokey)
             Me.FileTABLE2.Remove(mnemokey)
         End Sub
+
+        ''' <summary>
+        ''' Lets callers write repo.by_id -= id and repo.by_name -= mnemokey: the copy taken by Get
+        ''' shares the tables, so the entry goes from this repository too.
+        ''' </summary>
+        Public Class tREMOVE
+            Public repo As tREPO
+            Public isID As Boolean
+            Public Shared Operator -(ByVal r As tREMOVE, ByVal key As String) As tREMOVE
+                If r.isID Then r.repo.remove_by_id(key) Else r.repo.remove_by_name(key)
+                Return r
+            End Operator
+        End Class
+
+        Public Property by_id() As tREMOVE
+            Get
+                Return New tREMOVE With {.repo = Me, .isID = True}
+            End Get
+            Set(ByVal value As tREMOVE)
+            End Set
+        End Property
+
+        Public Property by_name() As tREMOVE
+            Get
+                Return New tREMOVE With {.repo = Me, .isID = False}
+            End Get
+            Set(ByVal value As tREMOVE)
+            End Set
+        End Property
 
         Public Sub remove_by_id(id As String)
             Dim mnemo As String = ""

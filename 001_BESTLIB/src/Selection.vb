@@ -1,12 +1,12 @@
 Imports System.Xml
-Public Module Selection
+Public Module sel
 
     Public Structure tDABENTRY
         Private selId As Integer
         Private destination As String
         Private used As Boolean
 
-        Public Sub Initialize(ByVal _selid As Integer)
+        Public Sub init(ByVal _selid As Integer)
             selId = _selid
             destination = "empty"
             used = False
@@ -17,32 +17,36 @@ Public Module Selection
             used = False
         End Sub
 
-        Public Sub set_id(ByVal id As Integer)
-            selId = id
+        Public Property id() As Integer
+            Set(ByVal _id As Integer)
+            selId = _id
             used = True
-        End Sub
+            End Set
+            Get
+            Return selId
+            End Get
+        End Property
 
-        Public Sub set_dest(ByVal dest As String)
-            destination = dest
+        Public Property dest() As String
+            Set(ByVal _dest As String)
+            destination = _dest
             ' The text "empty" marks a free slot.
             used = Not (destination.Equals("empty"))
-        End Sub
-
-        Public Function get_dest() As String
+            End Set
+            Get
             Return destination
-        End Function
+            End Get
+        End Property
 
-        Public Function get_addr() As String
+        Public ReadOnly Property addr() As String
+            Get
             ' Example: "12 34 - Foo" gives "1234".
             Return destination.Split("-"c)(0).Replace(" ", "")
-        End Function
+            End Get
+        End Property
 
         Public Function isUsed() As Boolean
             Return used
-        End Function
-
-        Public Function get_id() As Integer
-            Return selId
         End Function
 
         Public Sub save_xml(ByRef writer As XmlTextWriter)
@@ -53,8 +57,8 @@ Public Module Selection
         Public Sub load_xml(ByVal myEntry As XmlNode)
             ' Substring(2) strips the "ID" prefix and Substring(4) strips "DEST", matching
             ' save_xml.
-            Me.Initialize(CInt(myEntry.Name.Substring(2)))
-            Me.set_dest(myEntry.InnerText.Substring(4))
+            Me.init(CInt(myEntry.Name.Substring(2)))
+            Me.dest = myEntry.InnerText.Substring(4)
         End Sub
     End Structure
 
@@ -67,7 +71,7 @@ Public Module Selection
             Dim entry As tDABENTRY
             For i = 0 To 999
                 entry = Nothing
-                entry.Initialize(i)
+                entry.init(i)
                 DAB.Add(entry)
             Next
         End Sub
@@ -75,7 +79,7 @@ Public Module Selection
             Dim myList As New List(Of Integer)
             For Each entry As tDABENTRY In DAB
                 If Not entry.isUsed() Then
-                    myList.Add(entry.get_id)
+                    myList.Add(entry.id)
                 End If
             Next
             Return myList
@@ -98,8 +102,8 @@ Public Module Selection
         ''' outside 0 to 999 throws.
         ''' </summary>
         Public Sub set_entry(ByVal entry As tDABENTRY)
-            DAB.RemoveAt(entry.get_id)
-            DAB.Insert(entry.get_id, entry)
+            DAB.RemoveAt(entry.id)
+            DAB.Insert(entry.id, entry)
         End Sub
         Public Sub save_xml(ByRef writer As XmlTextWriter)
 

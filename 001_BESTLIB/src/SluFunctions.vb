@@ -1,13 +1,13 @@
 Imports System.Xml
 Imports System.Text
-Imports BEST_LIB.KeyboardModule.KeyboardConfig
-Public Module SluFunctions
+Imports BEST_LIB.kbd.tKBD
+Public Module slu
 
     ''' <summary>
     ''' This is a value type, but slot and KBDS are Hashtables, so copies of the structure share the
     ''' same tables. A value made without New(bus) leaves both tables Nothing.
     ''' </summary>
-    Public Structure SluConfig
+    Public Structure tSLU
         Public id As String
         Public name As String
         Public bus As String
@@ -21,7 +21,7 @@ Public Module SluFunctions
 
         Public mgpi1, mgpi2 As gpiconf
         Public mzonegpi1, mzonegpi2 As gpiconf
-        Public mmsg_zone1, mmsg_zone2 As Message
+        Public mmsg_zone1, mmsg_zone2 As msg
         Public KBDS As Hashtable
         Public xPOS As Integer
         Public yPOS As Integer
@@ -44,47 +44,47 @@ Public Module SluFunctions
             If (Not (slot.ContainsKey(theRightSlot))) Then
                 Return True
             Else
-                If (TypeOf (slot(theRightSlot)) Is MmlBuses.MmlBus) Then bIsMML = True Else bIsMML = False
+                If (TypeOf (slot(theRightSlot)) Is mml.tMML) Then bIsMML = True Else bIsMML = False
             End If
             Return False
         End Function
-        Public Sub GetNextSAC(ByRef Sac As SacBusModule.SacBusEntry, ByVal SlotINT As Integer)
+        Public Sub GetNextSAC(ByRef Sac As sac.tSAC, ByVal SlotINT As Integer)
             Dim AMML As Boolean
             ' Sac is left unchanged when SlotINT is 7.
             If RightSlotIsEmpty(SlotINT, AMML) Then
                 Sac.name = ""
             Else
-                If AMML Then Sac = CType(slot(SlotINT + 1), SacBusModule.SacBusEntry)
+                If AMML Then Sac = CType(slot(SlotINT + 1), sac.tSAC)
             End If
         End Sub
-        Public Sub GetNextMML(ByRef Mml As MmlBuses.MmlBus, ByVal SlotINT As Integer)
+        Public Sub GetNextMML(ByRef Mml As mml.tMML, ByVal SlotINT As Integer)
             Dim AMML As Boolean
             ' Mml is left unchanged when SlotINT is 7.
             If RightSlotIsEmpty(SlotINT, AMML) Then
                 Mml.name = ""
             Else
-                If AMML Then Mml = CType(slot(SlotINT + 1), MmlBuses.MmlBus)
+                If AMML Then Mml = CType(slot(SlotINT + 1), mml.tMML)
             End If
         End Sub
         ''' <summary>
         ''' There is no type check here. The caller must know the right slot holds a ZacSlot,
         ''' because any other card type makes the cast throw.
         ''' </summary>
-        Public Sub GetNextZAC(ByRef Zac As Zacs.ZacSlot, ByVal SlotINT As Integer)
-            Zac = CType(slot(SlotINT + 1), Zacs.ZacSlot)
+        Public Sub GetNextZAC(ByRef Zac As zac.tZAC, ByVal SlotINT As Integer)
+            Zac = CType(slot(SlotINT + 1), zac.tZAC)
         End Sub
         ''' <summary>
         ''' zac keeps its value when the previous slot is empty or holds another card type.
         ''' </summary>
-        Public Sub GetPrevZAC(ByRef zac As Zacs.ZacSlot, ByVal SlotINT As Integer)
+        Public Sub GetPrevZAC(ByRef zac As zac.tZAC, ByVal SlotINT As Integer)
             Dim prevslot As Integer = SlotINT - 1
-            If TypeOf (slot(prevslot)) Is Zacs.ZacSlot Then
-                zac = CType(slot(prevslot), Zacs.ZacSlot)
+            If TypeOf (slot(prevslot)) Is zac.tZAC Then
+                zac = CType(slot(prevslot), zac.tZAC)
             End If
         End Sub
         Public Function get_description() As String
             Dim sb As New StringBuilder
-            sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(233), slot.Values.OfType(Of Zacs.ZacSlot).Count))
+            sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(233), slot.Values.OfType(Of zac.tZAC).Count))
             If hasBCK Then sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(232), Funzioni.GetMess(192))) Else sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(232), Funzioni.GetMess(193)))
             If hasSHR Then sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(400), Funzioni.GetMess(192))) Else sb.AppendLine(String.Format("{0}: {1}", Funzioni.GetMess(400), Funzioni.GetMess(193)))
             If gpi0.ENABLE = BEST_H.GPIEN.ENABLED Then sb.AppendLine(gpi0.get_description(1)) Else sb.AppendLine(String.Format("{0} 1: {1}", Funzioni.GetMess(153), Funzioni.GetMess(193)))
@@ -98,9 +98,9 @@ Public Module SluFunctions
         ''' Stores the changed keyboard back under its uid, so the table entry holds the edit even
         ''' if KeyboardConfig is a value type.
         ''' </summary>
-        Public Sub edit_key(ByVal _kbdUID As Long, ByVal keyID As Integer, ByVal key As KeyboardModule.tKey)
-            Dim t_kbd As KeyboardModule.KeyboardConfig = KBDS(_kbdUID)
-            t_kbd.key(keyID) = key
+        Public Sub edit_key(ByVal _kbdUID As Long, ByVal keyID As Integer, ByVal key As kbd.tKey)
+            Dim t_kbd As kbd.tKBD = KBDS(_kbdUID)
+            t_kbd.set_key(keyID, key)
             set_kbd(_kbdUID, t_kbd)
         End Sub
         ''' <summary>
@@ -108,7 +108,7 @@ Public Module SluFunctions
         ''' type, so the result is an Object.
         ''' </summary>
         Public Function get_kbd_by_addr(ByVal addr As String)
-            Dim akbd As KeyboardModule.KeyboardConfig
+            Dim akbd As kbd.tKBD
             For Each akbd In KBDS.Values
                 If akbd.busid = addr Then Return akbd
             Next
@@ -122,21 +122,21 @@ Public Module SluFunctions
             Return KBDS.Values
         End Function
 
-        Public Function get_sacs() As List(Of SacBusModule.SacBusEntry)
-            Return slot.Values.OfType(Of SacBusModule.SacBusEntry).ToList
+        Public Function get_sacs() As List(Of sac.tSAC)
+            Return slot.Values.OfType(Of sac.tSAC).ToList
         End Function
 
-        Public Function get_mmls() As List(Of MmlBuses.MmlBus)
-            Return slot.Values.OfType(Of MmlBuses.MmlBus).ToList
+        Public Function get_mmls() As List(Of mml.tMML)
+            Return slot.Values.OfType(Of mml.tMML).ToList
         End Function
-        Public Function get_mius() As List(Of Mius.MiuSlot)
-            Return slot.Values.OfType(Of Mius.MiuSlot).ToList
+        Public Function get_mius() As List(Of miu.tMIU)
+            Return slot.Values.OfType(Of miu.tMIU).ToList
         End Function
-        Public Function get_zacs() As List(Of Zacs.ZacSlot)
-            Return slot.Values.OfType(Of Zacs.ZacSlot).ToList
+        Public Function get_zacs() As List(Of zac.tZAC)
+            Return slot.Values.OfType(Of zac.tZAC).ToList
         End Function
-        Public Function get_zac(ByVal slotINT As Integer) As Zacs.ZacSlot
-            Return DirectCast(slot(slotINT), Zacs.ZacSlot)
+        Public Function get_zac(ByVal slotINT As Integer) As zac.tZAC
+            Return DirectCast(slot(slotINT), zac.tZAC)
         End Function
 
         ''' <summary>
@@ -151,7 +151,7 @@ Public Module SluFunctions
                 list.Add(i)
             Next
             list.Add(122)
-            For Each akbd As KeyboardModule.KeyboardConfig In KBDS.Values
+            For Each akbd As kbd.tKBD In KBDS.Values
                 If CInt(akbd.bus) = bus Then
                     If CInt(akbd.id) <> id Then
                         list.Remove(CInt(akbd.id))
@@ -161,9 +161,9 @@ Public Module SluFunctions
             Return list
         End Function
 
-        Public Function seek_kbd_by_id(ByVal uid As Long) As KeyboardModule.KeyboardConfig
+        Public Function seek_kbd_by_id(ByVal uid As Long) As kbd.tKBD
             If KBDS.ContainsKey(uid) Then
-                Return CType(KBDS(uid), KeyboardModule.KeyboardConfig)
+                Return CType(KBDS(uid), kbd.tKBD)
             Else
                 Return Nothing
             End If
@@ -175,7 +175,7 @@ Public Module SluFunctions
         ''' <summary>
         ''' Throws if the uid is already present.
         ''' </summary>
-        Public Sub add_kbd(ByVal uid As Long, ByVal _kbd As KeyboardModule.KeyboardConfig)
+        Public Sub add_kbd(ByVal uid As Long, ByVal _kbd As kbd.tKBD)
             KBDS.Add(uid, _kbd)
         End Sub
         Public Function kbd_bid_to_busid(ByVal bid As Integer) As String
@@ -198,18 +198,18 @@ Public Module SluFunctions
             Next
             Dim bid As String
             Dim uniqueID As Long
-            Dim akbd As KeyboardModule.KeyboardConfig
+            Dim akbd As kbd.tKBD
             For Each bid In kbd_pos.Keys
                 uniqueID = kbd_busid_to_uid(bid)
                 If uniqueID <> 0 Then
-                    akbd = DirectCast(KBDS(uniqueID), KeyboardModule.KeyboardConfig)
+                    akbd = DirectCast(KBDS(uniqueID), kbd.tKBD)
                     akbd.set_position(kbd_pos(bid))
                     set_kbd(akbd.uniqueID, akbd)
                 End If
             Next
         End Sub
         Public Sub set_kbd_position(ByVal uid As Long, ByVal pos As Integer())
-            Dim akbd As KeyboardModule.KeyboardConfig = DirectCast(KBDS(uid), KeyboardModule.KeyboardConfig)
+            Dim akbd As kbd.tKBD = DirectCast(KBDS(uid), kbd.tKBD)
             akbd.set_position(pos)
             set_kbd(akbd.uniqueID, akbd)
 
@@ -217,7 +217,7 @@ Public Module SluFunctions
         ''' <summary>
         ''' Remove ignores a missing key, so this both replaces and inserts.
         ''' </summary>
-        Public Sub set_kbd(ByVal uid As Long, ByVal _kbd As KeyboardModule.KeyboardConfig)
+        Public Sub set_kbd(ByVal uid As Long, ByVal _kbd As kbd.tKBD)
             KBDS.Remove(uid)
             KBDS.Add(uid, _kbd)
         End Sub
@@ -338,19 +338,19 @@ Public Module SluFunctions
                 Dim addrS As String = aSlot.Name.Replace("_", ":").Substring(3)
                 Dim SType As String = aSlot("Type").InnerText
                 If SType = "ZAC" Then
-                    Dim aZAC As New Zacs.ZacSlot
+                    Dim aZAC As New zac.tZAC
                     aZAC.load_xml(aSlot)
                     slot.Add(CInt(addrS.Split(":"c)(2)), aZAC)
                 ElseIf SType = "SAC" Then
-                    Dim aSAC As New SacBusModule.SacBusEntry
+                    Dim aSAC As New sac.tSAC
                     aSAC.load_xml(aSlot)
                     slot.Add(CInt(addrS.Split(":"c)(2)), aSAC)
                 ElseIf SType = "MML" Then
-                    Dim AMML As New MmlBuses.MmlBus
+                    Dim AMML As New mml.tMML
                     AMML.load_xml(aSlot)
                     slot.Add(CInt(addrS.Split(":"c)(2)), AMML)
                 ElseIf SType = "MIU" Then
-                    Dim AMIU As New Mius.MiuSlot
+                    Dim AMIU As New miu.tMIU
                     AMIU.load_xml(aSlot)
                     slot.Add(CInt(addrS.Split(":"c)(2)), AMIU)
                 End If
@@ -359,7 +359,7 @@ Public Module SluFunctions
             'load kbds
             For i As Integer = 0 To myOpSlu("Keyboards").ChildNodes.Count - 1
                 Dim aKBD As XmlNode = myOpSlu("Keyboards").ChildNodes(i)
-                Dim aKeyboard As New KeyboardModule.KeyboardConfig(aKBD)
+                Dim aKeyboard As New kbd.tKBD(aKBD)
                 add_kbd(aKeyboard.uniqueID, aKeyboard)
             Next
 
@@ -498,23 +498,23 @@ Public Module SluFunctions
             ' order. Each card writes its own element name, which load_xml parses back into the
             ' slot number.
             For Each aSlot As Object In slot.Values
-                If TypeOf (aSlot) Is Zacs.ZacSlot Then
-                    Dim aZAC As Zacs.ZacSlot = aSlot
+                If TypeOf (aSlot) Is zac.tZAC Then
+                    Dim aZAC As zac.tZAC = aSlot
                     aZAC.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is SacBusModule.SacBusEntry Then
-                    Dim aSAC As SacBusModule.SacBusEntry = aSlot
+                ElseIf TypeOf (aSlot) Is sac.tSAC Then
+                    Dim aSAC As sac.tSAC = aSlot
                     aSAC.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is MmlBuses.MmlBus Then
-                    Dim AMML As MmlBuses.MmlBus = aSlot
+                ElseIf TypeOf (aSlot) Is mml.tMML Then
+                    Dim AMML As mml.tMML = aSlot
                     AMML.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is Mius.MiuSlot Then
-                    Dim AMIU As Mius.MiuSlot = aSlot
+                ElseIf TypeOf (aSlot) Is miu.tMIU Then
+                    Dim AMIU As miu.tMIU = aSlot
                     AMIU.save_xml(writer)
                 End If
             Next
             writer.WriteEndElement()
             writer.WriteStartElement("Keyboards")
-            For Each aKBD As KeyboardModule.KeyboardConfig In KBDS.Values
+            For Each aKBD As kbd.tKBD In KBDS.Values
                 aKBD.save_xml(writer)
             Next
             writer.WriteEndElement()
@@ -526,7 +526,7 @@ Public Module SluFunctions
         ''' </summary>
         Public Function kbd_busid_to_uid(ByVal bus_id As String) As Long
             Dim uniqueID As Long = 0
-            For Each akbd As KeyboardModule.KeyboardConfig In KBDS.Values
+            For Each akbd As kbd.tKBD In KBDS.Values
                 If akbd.busid = bus_id Then uniqueID = akbd.uniqueID
                 If uniqueID <> 0 Then Exit For
             Next

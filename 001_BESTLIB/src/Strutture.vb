@@ -38,18 +38,20 @@ Public Class Strutture
         ''' <summary>
         ''' True only when no line was added, so an empty report means the check passed.
         ''' </summary>
-        Function get_result() As Boolean
+        ReadOnly Property result() As Boolean
+            Get
             If IsNothing(report) Then
                 report = New List(Of String)
             End If
             Return (report.Count = 0)
-        End Function
+            End Get
+        End Property
 
     End Structure
 
 
     'struttura che servirà per configurare tutti gli allarmi
-    Public Structure Message
+    Public Structure msg
         Dim enable As Boolean
         Dim msgfile As String
 
@@ -137,7 +139,7 @@ Public Class Strutture
 
             ' Enum values are saved and matched by member name. Renaming a member of GPIEN,
             ' GPIMODE or GPITRIG makes older files load as defaults.
-            If myGPINODE.Item("GPIEN").InnerText = BEST_H.GPIEN.ENABLED.ToString Then
+            If myGPINODE.Item("GPIEN").InnerText = BEST_H.enum_name(BEST_H.GPIEN.ENABLED) Then
                 ENABLE = BEST_H.GPIEN.ENABLED
             End If
 
@@ -156,7 +158,7 @@ Public Class Strutture
 
                 tmpT = myGPINODE.Item("GPITRIG").InnerText
                 ' Any text other than FALLING_EDGE loads as RISING_EDGE.
-                If tmpT = BEST_H.GPITRIG.FALLING_EDGE.ToString Then
+                If tmpT = BEST_H.enum_name(BEST_H.GPITRIG.FALLING_EDGE) Then
                     TRIGGER = BEST_H.GPITRIG.FALLING_EDGE
                 Else
                     TRIGGER = BEST_H.GPITRIG.RISING_EDGE
@@ -172,18 +174,18 @@ Public Class Strutture
 
         Public Sub reportXML(ByRef writer As Xml.XmlTextWriter)
             writer.WriteStartElement("GPIEN")
-            writer.WriteString(ENABLE.ToString)
+            writer.WriteString(BEST_H.enum_name(ENABLE))
             writer.WriteEndElement()
 
             ' Must stay in step with loadXML, which reads these elements only when the input
             ' is enabled.
             If ENABLE = BEST_H.GPIEN.ENABLED Then
                 writer.WriteStartElement("GPIMODE")
-                writer.WriteString(MODE.ToString)
+                writer.WriteString(BEST_H.enum_name(MODE))
                 writer.WriteEndElement()
 
                 writer.WriteStartElement("GPITRIG")
-                writer.WriteString(TRIGGER.ToString)
+                writer.WriteString(BEST_H.enum_name(TRIGGER))
                 writer.WriteEndElement()
 
                 writer.WriteStartElement("GPIDURATION")
@@ -238,7 +240,8 @@ Public Class Strutture
         ''' Each verbose line is followed by a newline; with no lines the result is an empty
         ''' string.
         ''' </summary>
-        Function get_text() As String
+        ReadOnly Property text() As String
+            Get
             Dim out As String
             out = ""
 
@@ -247,7 +250,8 @@ Public Class Strutture
             Next
 
             Return out
-        End Function
+            End Get
+        End Property
 
     End Structure
 

@@ -89,9 +89,11 @@ Public Class USB_IO
     ''' <summary>
     ''' Returns the stored array itself, not a copy.
     ''' </summary>
-    Function get_usb_rx_data() As Byte()
+    ReadOnly Property usb_rx_data() As Byte()
+        Get
         Return usbRXDATA
-    End Function
+        End Get
+    End Property
 
 
     ''' <summary>

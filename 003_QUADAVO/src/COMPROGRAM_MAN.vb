@@ -59,9 +59,12 @@ Partial Class COMPROGRAM_MAN
         ' Lets pending events, including a Done handler that disposed the form, be processed
         ' before deciding whether to program.
         Application.DoEvents()
+        ' A failed compile (or compile-only success) has already disposed the form.
+        If IsDisposed Then Exit Sub
 
         If Not compileOnly Then
             ask_options()
+            If IsDisposed Then Exit Sub
             MsgBox("Project compiled - starting program", MsgBoxStyle.Information)
             Dim pr As String = program()
             Application.DoEvents()
@@ -161,6 +164,33 @@ Partial Class COMPROGRAM_MAN
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Erases the table on the device, then sends one SAVE per row of t.rowLEN bytes. Every
+    ''' command must answer RX_OK; the first other answer stops with False. Empty data only
+    ''' erases. With updateBar the label goes to the report and the bar follows the rows sent.
+    ''' </summary>
+    Function store_tab(ByVal t As Compiler.tBINTABLE, ByVal data As Byte(), ByVal updateBar As Boolean) As Boolean
+        Dim uts As USB_CTL.USB_RX_STATE
+        Dim nrows As Integer = data.Length \ t.rowLEN
+
+        If updateBar Then
+            progrStatLab.AppendText(t.tabLAB + vbCrLf)
+            progrSTATBAR.Value = 0
+        End If
+
+        uts = UsbManager.send_to_usb(CShort(t.cmdERASE), Nothing)
+        If uts <> USB_CTL.USB_RX_STATE.USB_RX_OK Then Return False
+
+        For r As Integer = 0 To nrows - 1
+            Dim row(t.rowLEN - 1) As Byte
+            Array.Copy(data, r * t.rowLEN, row, 0, t.rowLEN)
+            uts = UsbManager.send_to_usb(CShort(t.cmdSAVE), row)
+            If uts <> USB_CTL.USB_RX_STATE.USB_RX_OK Then Return False
+            If updateBar Then progrSTATBAR.Value = (r + 1) * progrSTATBAR.Maximum \ nrows
+        Next
+
+        Return True
+    End Function
 #End Region
 
 #Region "program"

@@ -93,6 +93,25 @@ Partial Public Class cloneKBD
         update_free_kbd_list(sk, "0")
     End Sub
 
+    ''' <summary>
+    ''' meKBD was made with New at selection time, so it already has its own uniqueID. Its key list
+    ''' is still the selected keyboard's and is copied here, so the two keyboards don't share keys.
+    ''' </summary>
+    Private Sub clone(ByVal sender As Object, ByVal e As System.EventArgs)
+        meKBD.keys = New List(Of kbd.tKey)(meKBD.keys)
+        meKBD.name = KBD_NAME.Text
+        If KBD_BUS_0.Checked Then meKBD.bus = "0"
+        meKBD.id = KBD_BUS_ID.SelectedItem.ToString
+        meKBD.checkMIC = MIC_CHECK.Checked
+        meKBD.checkMusic = CheckBoxMusic.Checked
+
+        Funzioni.ProjMan.update_kbd_proj(meKBD)
+        ObjManager.create_kbd_pan(meKBD, My.Settings.smallIcons)
+        ObjManager.populate_tree()
+        ObjManager.update_save_button()
+        Me.Close()
+    End Sub
+
     Private Sub CANC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CANC_BUT.Click
         Me.Close()
     End Sub

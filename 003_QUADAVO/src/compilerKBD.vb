@@ -1,5 +1,39 @@
 Module compilerKBD
     ''' <summary>
+    '''     ANALISI TASTIERE: per ogni tastiera gli eventi dei tasti (righe SRC, PE, ADDR) e la
+    '''     riga della tabella KBD
+    ''' </summary>
+    ''' <remarks>
+    '''     Come per le GPI in analyzeSLU, un tasto dà un evento solo se ha un pacchetto sonoro il
+    '''     cui primo audio ha tipo minore di 7 e se convKEYCFG non lo spegne (&amp;HFF: destinazione
+    '''     vuota o modo diverso da PTT/ONOFF). L'evento ha sorgente busMIC, l'indirizzo bus/id della
+    '''     tastiera e il numero del tasto da 0.
+    ''' </remarks>
+    Public Sub analyzeKBD(ByVal kbds As IEnumerable, ByVal bIMP As Byte)
+        Dim ppyload() As Byte = {0, 0}
+
+        For Each k As BEST_LIB.kbd.tKBD In kbds
+            Dim kbus As Byte = convKBD_BUSID(k.bus, k.id)
+
+            For i As Integer = 0 To k.keys.Count - 1
+                Dim ep As BEST_LIB.exec_pack.execPack = k.keys(i).exPACK
+
+                If ep.type = BEST_LIB.BEST_H.PackType.sound AndAlso convKEYCFG(k.keys(i)) <> KeyOFF Then
+                    If CType(ep.payload, BEST_LIB.exec_pack.soundPak).seq(0).type < 7 Then
+                        Dim intb() As Byte = setEP_ID(compilePE(ep))
+                        Dim payloadDT() As Byte = setDT_ID(compileADDR(ep.destination))
+                        Dim evCode As Byte = setOPT_EV(ep)
+
+                        compileEVENT(bIMP, SOURCE_TYPE.busMIC, kbus, CByte(i), evCode, intb, payloadDT, ppyload)
+                    End If
+                End If
+            Next
+
+            convKBD(k)
+        Next
+    End Sub
+
+    ''' <summary>
     '''     COMPILA TABELLA KEYBOARD
     ''' </summary>
     ''' <param name="KBD">keyboard</param>

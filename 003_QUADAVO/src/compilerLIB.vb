@@ -110,6 +110,25 @@ Module compilerLIB
     Public tabADDR As Compiler.tBINTABLE
     Public tabDAB As Compiler.tBINTABLE
 
+    ''' <summary>
+    ''' Crea le liste delle tabelle (initTABLES le svuota soltanto) e i descrittori con cui
+    ''' COMPROGRAM_MAN.store_tab scrive ogni tabella sul dispositivo: lunghezza riga e comandi
+    ''' READ, ERASE, SAVE, COUNT. La SLU va a mattoni di 34 byte (204 = 6 mattoni) e non ha COUNT.
+    ''' </summary>
+    Sub New()
+        tablePE = New List(Of Byte())
+        tableADDR = New List(Of Byte())
+        tableDAB = New List(Of Byte())
+        tableSRC = New List(Of Byte())
+
+        tabSRC = New Compiler.tBINTABLE(lenSRC, USB_IO.USB_COMMAND_ID.ID_READ_EV, USB_IO.USB_COMMAND_ID.ID_ERASE_EV, USB_IO.USB_COMMAND_ID.ID_SAVE_EV, USB_IO.USB_COMMAND_ID.ID_COUNT_EV, "SRC")
+        tabPE = New Compiler.tBINTABLE(lenPE, USB_IO.USB_COMMAND_ID.ID_READ_EP, USB_IO.USB_COMMAND_ID.ID_ERASE_EP, USB_IO.USB_COMMAND_ID.ID_SAVE_EP, USB_IO.USB_COMMAND_ID.ID_COUNT_EP, "PE")
+        tabADDR = New Compiler.tBINTABLE(lenADDR_ROW, USB_IO.USB_COMMAND_ID.ID_READ_DP, USB_IO.USB_COMMAND_ID.ID_ERASE_DP, USB_IO.USB_COMMAND_ID.ID_SAVE_DP, USB_IO.USB_COMMAND_ID.ID_COUNT_DP, "ADDR")
+        tabDAB = New Compiler.tBINTABLE(lenDAB, USB_IO.USB_COMMAND_ID.ID_READ_AB, USB_IO.USB_COMMAND_ID.ID_ERASE_AB, USB_IO.USB_COMMAND_ID.ID_SAVE_AB, USB_IO.USB_COMMAND_ID.ID_COUNT_AB, "DAB")
+        tabSLOTS = New Compiler.tBINTABLE(lenSLOT, USB_IO.USB_COMMAND_ID.ID_READ_SC, USB_IO.USB_COMMAND_ID.ID_ERASE_SC, USB_IO.USB_COMMAND_ID.ID_SAVE_SC, USB_IO.USB_COMMAND_ID.ID_COUNT_SC, "SLOTS")
+        tabKBD = New Compiler.tBINTABLE(lenKBD, USB_IO.USB_COMMAND_ID.ID_READ_KB, USB_IO.USB_COMMAND_ID.ID_ERASE_KB, USB_IO.USB_COMMAND_ID.ID_SAVE_KB, USB_IO.USB_COMMAND_ID.ID_COUNT_KB, "KBD")
+        tabSLU = New Compiler.tBINTABLE(lenSLUBRICK, USB_IO.USB_COMMAND_ID.ID_READ_SLU_CFG_BRICK, USB_IO.USB_COMMAND_ID.ID_ERASE_SLU_CFG, USB_IO.USB_COMMAND_ID.ID_SAVE_SLU_CFG_BRICK, USB_IO.USB_COMMAND_ID.ID_OK, "SLU")
+    End Sub
 
 #End Region
 

@@ -1,7 +1,7 @@
 Option Explicit On
-Imports QUADAVO.BEST_LIB.zac
-Imports QUADAVO.BEST_LIB.sac
-Imports QUADAVO.BEST_LIB.mml
+Imports BEST_LIB.zac
+Imports BEST_LIB.sac
+Imports BEST_LIB.mml
 
 Module compilerSLOT
 	''' <summary>

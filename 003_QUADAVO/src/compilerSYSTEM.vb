@@ -1,10 +1,10 @@
 Option Explicit On
-Imports QUADAVO.BEST_LIB.zac
-Imports QUADAVO.BEST_LIB.slu
-Imports QUADAVO.BEST_LIB.Strutture
-Imports QUADAVO.BEST_LIB.events
-Imports QUADAVO.BEST_LIB.exec_pack
-Imports QUADAVO.BEST_LIB
+Imports BEST_LIB.zac
+Imports BEST_LIB.slu
+Imports BEST_LIB.Strutture
+Imports BEST_LIB.events
+Imports BEST_LIB.exec_pack
+Imports BEST_LIB
 Module compilerSYSTEM
 	''' <summary>
 	''' Copies the main unit's zone manual-message settings onto every ZAC of the main unit and of

@@ -108,7 +108,7 @@ Public Class preMain
     End Sub
 
     Private Sub GEN_SWKEY_BUT_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim tmpform As New SWKEY_GEN
+        Dim tmpform As New SWKEY_CFG
         tmpform.ShowDialog()
     End Sub
 

@@ -1,0 +1,146 @@
+Imports System.Xml
+
+Public Module ecu
+
+    ''' <summary>
+    ''' Unita' di espansione (EV8Z) con gli slot da 2 a 9. Come tSLU, slot e' una Hashtable, quindi
+    ''' le copie della struttura condividono la stessa tabella.
+    ''' </summary>
+    Public Structure tECU
+        Public bus As String            ' "x:n"
+        Public slot As Hashtable
+        Public hasBCK As Boolean
+        Public xPOS As Integer
+        Public yPOS As Integer
+
+        Public Sub New(ByVal _bus As String)
+            bus = _bus
+            slot = New Hashtable()
+        End Sub
+
+        Public ReadOnly Property zacs() As List(Of zac.tZAC)
+            Get
+                Return slot.Values.OfType(Of zac.tZAC).ToList
+            End Get
+        End Property
+
+        Public ReadOnly Property mmls() As List(Of mml.tMML)
+            Get
+                Return slot.Values.OfType(Of mml.tMML).ToList
+            End Get
+        End Property
+
+        Public ReadOnly Property mius() As List(Of miu.tMIU)
+            Get
+                Return slot.Values.OfType(Of miu.tMIU).ToList
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Come tSLU.RightSlotIsEmpty, ma l'ultimo slot di una ECU e' il 9.
+        ''' </summary>
+        Private Function RightSlotIsEmpty(ByVal SlotINT As Integer, ByRef bIsMML As Boolean) As Boolean
+            Dim theRightSlot As Integer = SlotINT + 1
+            If theRightSlot >= 10 Then Return False
+            If (Not (slot.ContainsKey(theRightSlot))) Then
+                Return True
+            Else
+                If (TypeOf (slot(theRightSlot)) Is mml.tMML) Then bIsMML = True Else bIsMML = False
+            End If
+            Return False
+        End Function
+
+        ''' <summary>
+        ''' Mml riceve l'MML dello slot a destra; il nome diventa "" se lo slot e' vuoto, e Mml resta
+        ''' com'e' per l'ultimo slot o se a destra c'e' un'altra scheda.
+        ''' </summary>
+        Public Sub GetNextMML(ByRef Mml As mml.tMML, ByVal SlotINT As Integer)
+            Dim AMML As Boolean
+            If RightSlotIsEmpty(SlotINT, AMML) Then
+                Mml.name = ""
+            Else
+                If AMML Then Mml = CType(slot(SlotINT + 1), mml.tMML)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' zac resta com'e' se lo slot precedente e' vuoto o contiene un'altra scheda.
+        ''' </summary>
+        Public Sub GetPrevZAC(ByRef zac As zac.tZAC, ByVal SlotINT As Integer)
+            Dim prevslot As Integer = SlotINT - 1
+            If TypeOf (slot(prevslot)) Is zac.tZAC Then
+                zac = CType(slot(prevslot), zac.tZAC)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Legge Info e Slots scritti da save_xml, aggiungendo le schede alla tabella esistente.
+        ''' </summary>
+        Public Sub load_xml(ByVal myOpEcu As XmlNode)
+            bus = myOpEcu("Info")("Bus").InnerText
+            xPOS = myOpEcu("Info")("X_POS").InnerText
+            yPOS = myOpEcu("Info")("Y_POS").InnerText
+            hasBCK = myOpEcu("Info")("HasBCK").InnerText = "True"
+            If slot Is Nothing Then slot = New Hashtable()
+            ' Come in tSLU: il terzo campo del nome dell'elemento e' lo slot.
+            For i As Integer = 0 To myOpEcu("Slots").ChildNodes.Count - 1
+                Dim aSlot As XmlNode = myOpEcu("Slots").ChildNodes(i)
+                Dim addrS As String = aSlot.Name.Replace("_", ":").Substring(3)
+                Dim SType As String = aSlot("Type").InnerText
+                If SType = "ZAC" Then
+                    Dim aZAC As New zac.tZAC
+                    aZAC.load_xml(aSlot)
+                    slot.Add(CInt(addrS.Split(":"c)(2)), aZAC)
+                ElseIf SType = "SAC" Then
+                    Dim aSAC As New sac.tSAC
+                    aSAC.load_xml(aSlot)
+                    slot.Add(CInt(addrS.Split(":"c)(2)), aSAC)
+                ElseIf SType = "MML" Then
+                    Dim AMML As New mml.tMML
+                    AMML.load_xml(aSlot)
+                    slot.Add(CInt(addrS.Split(":"c)(2)), AMML)
+                ElseIf SType = "MIU" Then
+                    Dim AMIU As New miu.tMIU
+                    AMIU.load_xml(aSlot)
+                    slot.Add(CInt(addrS.Split(":"c)(2)), AMIU)
+                End If
+            Next
+        End Sub
+
+        Public Sub save_xml(ByRef writer As XmlTextWriter)
+            writer.WriteStartElement("Info")
+            writer.WriteStartElement("Bus")
+            writer.WriteString(bus)
+            writer.WriteEndElement()
+            writer.WriteStartElement("X_POS")
+            writer.WriteString(xPOS.ToString)
+            writer.WriteEndElement()
+            writer.WriteStartElement("Y_POS")
+            writer.WriteString(yPOS.ToString)
+            writer.WriteEndElement()
+            writer.WriteStartElement("HasBCK")
+            writer.WriteString(hasBCK.ToString)
+            writer.WriteEndElement()
+            writer.WriteEndElement()
+
+            writer.WriteStartElement("Slots")
+            For Each aSlot As Object In slot.Values
+                If TypeOf (aSlot) Is zac.tZAC Then
+                    Dim aZAC As zac.tZAC = aSlot
+                    aZAC.save_xml(writer)
+                ElseIf TypeOf (aSlot) Is sac.tSAC Then
+                    Dim aSAC As sac.tSAC = aSlot
+                    aSAC.save_xml(writer)
+                ElseIf TypeOf (aSlot) Is mml.tMML Then
+                    Dim AMML As mml.tMML = aSlot
+                    AMML.save_xml(writer)
+                ElseIf TypeOf (aSlot) Is miu.tMIU Then
+                    Dim AMIU As miu.tMIU = aSlot
+                    AMIU.save_xml(writer)
+                End If
+            Next
+            writer.WriteEndElement()
+        End Sub
+    End Structure
+
+End Module
