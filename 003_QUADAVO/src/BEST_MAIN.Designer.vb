@@ -71,7 +71,7 @@ Partial Class BEST_MAIN
         Me.MAIN_TOOL.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SAVE_BUT, Me.LOGIN_BUT, Me.ToolStripSeparator1, Me.COMP_BUT, Me.ONLINE_BUT, Me.ToolStripSeparator2, Me.ADDECU_BUT, Me.ADDKBD_BUT, Me.CLONE_BUT, Me.ToolStripSeparator3, Me.MMSG_BUT, Me.MUSIC_BUT, Me.GRP_BUT, Me.DIAL_BUT, Me.DEFZAC_BUT, Me.SD_BUT, Me.UNI_BUT, Me.UNL_BUT, Me.ToolStripSeparator4, Me.ICONS_BUT})
         Me.MAIN_TOOL.Location = New System.Drawing.Point(0, 0)
         Me.MAIN_TOOL.Name = "MAIN_TOOL"
-        Me.MAIN_TOOL.Size = New System.Drawing.Size(1264, 39)
+        Me.MAIN_TOOL.Size = New System.Drawing.Size(1024, 39)
         Me.MAIN_TOOL.TabIndex = 0
         '
         'SAVE_BUT
@@ -282,13 +282,13 @@ Partial Class BEST_MAIN
         Me.LIST_TREE.HideSelection = False
         Me.LIST_TREE.Location = New System.Drawing.Point(0, 39)
         Me.LIST_TREE.Name = "LIST_TREE"
-        Me.LIST_TREE.Size = New System.Drawing.Size(230, 722)
+        Me.LIST_TREE.Size = New System.Drawing.Size(200, 661)
         Me.LIST_TREE.TabIndex = 1
         '
         'MAIN_SPLIT
         '
         Me.MAIN_SPLIT.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.MAIN_SPLIT.Location = New System.Drawing.Point(230, 39)
+        Me.MAIN_SPLIT.Location = New System.Drawing.Point(200, 39)
         Me.MAIN_SPLIT.Name = "MAIN_SPLIT"
         '
         'MAIN_SPLIT.Panel1
@@ -298,8 +298,8 @@ Partial Class BEST_MAIN
         'MAIN_SPLIT.Panel2
         '
         Me.MAIN_SPLIT.Panel2.Controls.Add(Me.OBJ_CFG)
-        Me.MAIN_SPLIT.Size = New System.Drawing.Size(1034, 722)
-        Me.MAIN_SPLIT.SplitterDistance = 420
+        Me.MAIN_SPLIT.Size = New System.Drawing.Size(824, 661)
+        Me.MAIN_SPLIT.SplitterDistance = 360
         Me.MAIN_SPLIT.TabIndex = 2
         '
         'areaBAM
@@ -309,7 +309,7 @@ Partial Class BEST_MAIN
         Me.areaBAM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.areaBAM.Location = New System.Drawing.Point(0, 0)
         Me.areaBAM.Name = "areaBAM"
-        Me.areaBAM.Size = New System.Drawing.Size(420, 722)
+        Me.areaBAM.Size = New System.Drawing.Size(360, 661)
         Me.areaBAM.TabIndex = 0
         '
         'OBJ_CFG
@@ -318,20 +318,21 @@ Partial Class BEST_MAIN
         Me.OBJ_CFG.Dock = System.Windows.Forms.DockStyle.Fill
         Me.OBJ_CFG.Location = New System.Drawing.Point(0, 0)
         Me.OBJ_CFG.Name = "OBJ_CFG"
-        Me.OBJ_CFG.Size = New System.Drawing.Size(610, 722)
+        Me.OBJ_CFG.Size = New System.Drawing.Size(460, 661)
         Me.OBJ_CFG.TabIndex = 0
         '
         'BEST_MAIN
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1264, 761)
+        Me.ClientSize = New System.Drawing.Size(1024, 700)
         Me.Controls.Add(Me.MAIN_SPLIT)
         Me.Controls.Add(Me.LIST_TREE)
         Me.Controls.Add(Me.MAIN_TOOL)
         Me.Name = "BEST_MAIN"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "BEST_MAIN"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.MAIN_TOOL.ResumeLayout(False)
         Me.MAIN_TOOL.PerformLayout()
         Me.MAIN_SPLIT.Panel1.ResumeLayout(False)

@@ -214,30 +214,7 @@ Public Class BEST_MAIN
     ''' </summary>
     Private Sub MMSG_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MMSG_BUT.Click
         Dim meSLU As slu.tSLU = ProjMan.slu
-        Dim tmpform As New MANUAL_MSG_CONFIG
-        tmpform.mymeSLU = meSLU
-        tmpform.mmEV6ZGPI0 = meSLU.mgpi1
-        tmpform.mmEV6ZGPI1 = meSLU.mgpi2
-        tmpform.mmMZABGPI0 = meSLU.mzonegpi1
-        tmpform.mmMZABGPI1 = meSLU.mzonegpi2
-        tmpform.zone0_filemsg = meSLU.mmsg_zone1
-        tmpform.zone1_filemsg = meSLU.mmsg_zone2
-        tmpform.MMSG_NAME_SD1.Text = meSLU.mgpi1.exPack.name
-        tmpform.MMSG_NAME_SD2.Text = meSLU.mgpi2.exPack.name
-        tmpform.MMSG_NAME_Z1.Text = meSLU.mzonegpi1.exPack.name
-        tmpform.MMSG_NAME_Z2.Text = meSLU.mzonegpi2.exPack.name
-        tmpform.EN_MMSG_SD1.Checked = (meSLU.mgpi1.ENABLE = BEST_H.GPIEN.ENABLED)
-        tmpform.EN_MMSG_SD2.Checked = (meSLU.mgpi2.ENABLE = BEST_H.GPIEN.ENABLED)
-        tmpform.EN_MMSG_Z1.Checked = meSLU.mmsg_zone1.enable
-        tmpform.EN_MMSG_Z2.Checked = meSLU.mmsg_zone2.enable
-        tmpform.NoStopTime.Value = meSLU.manual_msg_time
-        tmpform.LowPowerTestPeriod.Value = meSLU.low_power_test_period
-        tmpform.LowPowerTestTime.Value = meSLU.low_power_test_duration
-        If tmpform.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ProjMan.update_slu_proj(tmpform.mymeSLU)
-            ObjManager.update_save_button()
-        End If
-        tmpform.Dispose()
+        If SLUCFG_CTL.manual_msg_config(meSLU) = Windows.Forms.DialogResult.OK Then ProjMan.update_slu_proj(meSLU)
     End Sub
 
     Private Sub MUSIC_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MUSIC_BUT.Click

@@ -710,6 +710,7 @@ Public Class ECU_PAN
         Else
 
             ProjMan.restore_ecu_proj(mEECU)
+            updatePAN()
 
         End If
 
@@ -834,6 +835,7 @@ Public Class ECU_PAN
                     mEECU.slot.Remove(slotINT - 1)
                     mEECU.slot.Add(slotINT - 1, prevZAC)
                 End If
+                ProjMan.update_ecu_proj(mEECU)
 
                 Globals.ObjManager.update_save_button()
 

@@ -21,7 +21,7 @@ Public Class KDCFG_CTL
         'TRADUCO I COMPONETI
         KBD_NAME_LAB.Text = GetMess(154)
         MIC_CHECK.Text = GetMess(228)
-        CheckBoxMusic.Text = GetMess(452)
+        CheckBoxMusic.Text = GetMess(436)
 
         KEY_SETTINGS_GRP.Text = GetMess(136)
         KBD_SETTINGS_GRP.Text = GetMess(99)
@@ -34,7 +34,7 @@ Public Class KDCFG_CTL
         kmnuSETALL.Text = GetMess(138)
 
         GroupBox1.Text = GetMess(302) 'EQUALIZER
-        DIAL_LAB.Text = GetMess(453)
+        DIAL_LAB.Text = GetMess(78)
 
         Dim vol As Integer, bass As Integer, mid As Integer, treb As Integer
 
@@ -117,7 +117,7 @@ Public Class KDCFG_CTL
                         .Text = GetMess(212)
 
                     Case BEST_H.KeyType.DIALER_KEY
-                        .Text = GetMess(453) & " - " & meKBD.keys(j).exPACK.name
+                        .Text = GetMess(78) & " - " & meKBD.keys(j).exPACK.name
                         .Nodes.AddRange(get_tree(meKBD.keys(j).exPACK.payload))
 
                     Case BEST_H.KeyType.ALLKEY

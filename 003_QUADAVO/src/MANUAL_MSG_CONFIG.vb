@@ -138,6 +138,16 @@ Public Class MANUAL_MSG_CONFIG
 
 
     End Sub
+    ''' <summary>
+    ''' Porta nell'unita' i due messaggi manuali SD (EV6Z) della form, abilitati secondo le spunte,
+    ''' come fa OK_BUT_Click per mymeSLU.
+    ''' </summary>
+    Private Sub Compile_seq_for_generic_Slot(ByRef unitSLU As slu.tSLU)
+        unitSLU.mgpi1 = mmEV6ZGPI0
+        unitSLU.mgpi2 = mmEV6ZGPI1
+        unitSLU.mgpi1.ENABLE = IIf(EN_MMSG_SD1.Checked, 1, 0)
+        unitSLU.mgpi2.ENABLE = IIf(EN_MMSG_SD2.Checked, 1, 0)
+    End Sub
 
     ''' <summary>
     ''' abilita il/i msg(s) da utilizzare, nella creazione globale

@@ -13,7 +13,7 @@ Public Class REPO_SYNC
 
     Public Sub New(ByVal type As BEST_H.RepoType, ByVal queue As Queue(Of Strutture.WaveRepoInfo))
         InitializeComponent()
-        Me.Text = Funzioni.GetMess(444)
+        Me.Text = Funzioni.GetMess(73)
         repoTYPE = type
         pathQueue = queue
     End Sub

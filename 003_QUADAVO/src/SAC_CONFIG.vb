@@ -14,7 +14,7 @@ Public Class SAC_CONFIG
         SAC_Cfg.Location = New Point(0, 0)
         AddHandler SAC_Cfg.result, AddressOf SAC_CFG_result
         Me.Controls.Add(SAC_Cfg)
-        Me.Text = BEST_LIB.Funzioni.GetMess(409)
+        Me.Text = BEST_LIB.Funzioni.labelSAC
 
 
     End Sub

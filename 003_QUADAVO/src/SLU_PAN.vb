@@ -595,6 +595,9 @@ Public Class SLU_PAN
         Else
 
             ProjMan.restore_slu_proj(meSLU)
+            ' Slot edits made inside the dialog are already in the project, so the restored copy
+            ' is drawn again.
+            updatePAN()
 
         End If
 
@@ -673,6 +676,8 @@ Public Class SLU_PAN
                     meSLU.slot.Add(slotINT - 1, prevZAC)
                 End If
 
+                ' The project keeps its own copy of the SLU, so the delete is written to it here.
+                ProjMan.update_slu_proj(meSLU)
                 Globals.ObjManager.update_save_button()
 
             End If

@@ -23,14 +23,8 @@ Partial Public Module Validator
 
         ' analyzeSLU conta i file dell'archivio prima di crearne la cartella.
         If Not repoSLUInfo.Exists Then
-            chr.add_to_report(String.Format(GetMess(451), repoSLUInfo.FullName))
+            chr.add_to_report(String.Format(GetMess(77), repoSLUInfo.FullName))
         End If
-
-        ' analyzeMANUALMSG legge ogni modulo negli slot come ZAC.
-        check_slots(chr, sl.name, sl.slot)
-        For Each e As ecu.tECU In ProjMan.ecus
-            check_slots(chr, e.bus, e.slot)
-        Next
 
         ' GPI della SLU (analyzeSLU)
         If sl.gpi0.ENABLE Then check_pack(chr, sl.name & " GPI 0", sl.gpi0.exPack, True)
@@ -54,7 +48,7 @@ Partial Public Module Validator
         ' Tastiere (analyzeKBD / convK)
         For Each k As kbd.tKBD In ProjMan.kbds
             ' convK ha 16 byte di configurazione tasti, 2 per tasto.
-            If k.keys.Count > 8 Then chr.add_to_report(String.Format(GetMess(449), k.name))
+            If k.keys.Count > 8 Then chr.add_to_report(String.Format(GetMess(75), k.name))
 
             For i As Integer = 0 To k.keys.Count - 1
                 Dim ep As execPack = k.keys(i).exPACK
@@ -67,17 +61,6 @@ Partial Public Module Validator
 
         Return chr
     End Function
-
-    ''' <summary>
-    ''' Un modulo che non sia uno ZAC negli slot fa fallire il cast di analyzeMANUALMSG.
-    ''' </summary>
-    Private Sub check_slots(ByRef chr As CheckReport, ByVal where As String, ByVal slots As Hashtable)
-        For Each key As Object In slots.Keys
-            If Not TypeOf slots(key) Is zac.tZAC Then
-                chr.add_to_report(String.Format(GetMess(450), where, key))
-            End If
-        Next
-    End Sub
 
     ''' <summary>
     ''' Messaggi e GPI di uno ZAC come li compilano analyzeMANUALMSG e analyzeZAC: le GPI proprie
@@ -124,7 +107,7 @@ Partial Public Module Validator
             If String.IsNullOrEmpty(ep.destination) Then
                 chr.add_to_report(String.Format(GetMess(446), where))
             ElseIf expand_address_group(ep.destination).Count = 0 Then
-                chr.add_to_report(String.Format(GetMess(448), where, ep.destination))
+                chr.add_to_report(String.Format(GetMess(74), where, ep.destination))
             End If
         End If
 

@@ -131,6 +131,13 @@ Module compilerSLOT
 		Dim tmp1 As Integer
 		Dim tmp2 As Integer
 		Dim retarr(3) As Byte
+		' A negative value means "use the project default".
+		Dim def As BEST_LIB.zac.ZacSettings = BEST_LIB.Funzioni.ProjMan.default_zac_settings()
+		If zSett.line_test_window < 0 Then zSett.line_test_window = def.line_test_window
+		If zSett.line_fail_threshold < 0 Then zSett.line_fail_threshold = def.line_fail_threshold
+		If zSett.line_v < 0 Then zSett.line_v = def.line_v
+		If zSett.delta_v < 0 Then zSett.delta_v = def.delta_v
+		If zSett.delta_load < 0 Then zSett.delta_load = def.delta_load
 		tmp = (zSett.line_test_window << 4)
 		tmp1 = zSett.line_fail_threshold
 		tmp2 = tmp + tmp1

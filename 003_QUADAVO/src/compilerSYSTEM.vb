@@ -26,7 +26,7 @@ Module compilerSYSTEM
 		' Changes go into a clone because the table whose values are being enumerated can't be
 		' changed inside the loop.
 		Local_Temp_Slu.slot = CType(Local_Slu.slot.Clone, Hashtable)
-		For Each tt As BEST_LIB.zac.tZAC In (From mllp As BEST_LIB.zac.tZAC In BEST_LIB.Funzioni.ProjMan.slu.slot.Values Select mllp)
+		For Each tt As BEST_LIB.zac.tZAC In (From mllp As BEST_LIB.zac.tZAC In BEST_LIB.Funzioni.ProjMan.slu.slot.Values.OfType(Of BEST_LIB.zac.tZAC)() Select mllp)
 			Dim rr As String = tt.bus
 			' The slot key is the third colon-separated field of the bus string, read as an
 			' integer. A shorter or non-numeric value raises an exception.
@@ -69,7 +69,7 @@ Module compilerSYSTEM
 			' Local_Ecu is reused, so its table is replaced by each ECU's clone before that ECU is
 			' processed.
 			Local_Ecu.slot = CType(rte.slot.Clone, Hashtable)
-			For Each tt As BEST_LIB.zac.tZAC In (From mllp As BEST_LIB.zac.tZAC In rte.slot.Values Select mllp)
+			For Each tt As BEST_LIB.zac.tZAC In (From mllp As BEST_LIB.zac.tZAC In rte.slot.Values.OfType(Of BEST_LIB.zac.tZAC)() Select mllp)
 				Dim rr As String = tt.bus
 				Dim rrz As Integer = CInt(rr.Split(":"c)(2))
 
@@ -144,7 +144,7 @@ Module compilerSYSTEM
 		' significant byte first.
 		Array.Reverse(pp)	'SerialID e' il contrario (FF02 diventa 02FF)
 
-		Dim bb As Byte = convZAC_SLU_BUSID(slu.bus)     'Ok
+		Dim bb As Byte = convZAC_SLU_BUSID(slu.bus & ":0")     'Ok
 		If slu.gpi0.ENABLE Then
 			Dim _gpi_is_sound As BEST_LIB.BEST_H.AudioType = CType(slu.gpi0.exPack.payload, BEST_LIB.exec_pack.soundPak).seq(0).type
 			' Only inputs whose first sound has a type below 7 get an event. The payload must be a
@@ -202,7 +202,7 @@ Module compilerSYSTEM
 		If String.IsNullOrEmpty(iinf.projname) Then
 			iinf.projname = "EMPTY_NAME_"
 		End If
-		Dim busf As Byte = convZAC_SLU_BUSID(slu.bus)		'Ok
+		Dim busf As Byte = convZAC_SLU_BUSID(slu.bus & ":0")		'Ok
 		Dim strnam As String
 		' In VB a Nothing string also equals "", so a missing name becomes "EMPTY_NAME" too.
 		If slu.name = "" Then
