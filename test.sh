@@ -4,5 +4,6 @@ set -euo pipefail
 cd "$(dirname "$0")"
 mkdir -p .bin && ln -sf "$(command -v ffmpeg)" .bin/ffmpeg.exe
 dotnet build QUADAVO.slnx
-PATH="$PWD/.bin:$PATH" MONO_IOMAP=all mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe" \
-    tests/bin/Debug/net48/tests.dll --noresult
+RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
+# The tests' projects and settings go to a scratch home folder.
+HOME="$(mktemp -d)" PATH="$PWD/.bin:$PATH" MONO_IOMAP=all mono "$RUNNER" tests/bin/Debug/net48/tests.dll --noresult
