@@ -36,8 +36,10 @@ Module HIDDLLInterface
 
     Function ConnectToHID(ByVal h As Object) As Boolean
         host = h
-        host.OnPlugged(DEVICE_HANDLE)
+        ' Read notices are on before the plugged handler talks to the device, as when the DLL's
+        ' change notice is handled while that handler waits for its first answer.
         host.OnChanged()
+        host.OnPlugged(DEVICE_HANDLE)
         Return True
     End Function
 

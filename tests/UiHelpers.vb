@@ -55,4 +55,10 @@ Module Ui
         Loop While Now < until
     End Sub
 
+    ''' <summary>Runs act once on the next visible form of type t (a Friend form the tests cannot name).</summary>
+    Public Sub WhenShown(ByVal t As Type, ByVal act As Action(Of Form))
+        handlers.Add(New KeyValuePair(Of Type, Action(Of Form))(t, act))
+        poll.Start()
+    End Sub
+
 End Module

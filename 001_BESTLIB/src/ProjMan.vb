@@ -636,12 +636,16 @@ Partial Public Module Funzioni
 #End Region
 
 #Region "REPOSITORY E DAB"
+        ''' <summary>
+        ''' The copy shares the project's tables: the repository editors add, remove and (on Cancel)
+        ''' take back entries in place, and WAV_CONFIG lists what they left.
+        ''' </summary>
         Public Shared Function get_repo(ByVal t As RepoType) As tREPO
-            Return copy_repo(mySD.get_repo(t))
+            Return mySD.get_repo(t)
         End Function
 
         Public Shared Sub update_repo(ByVal r As tREPO, ByVal t As RepoType)
-            mySD.update_repo(copy_repo(r), t)
+            mySD.update_repo(r, t)
         End Sub
 
         ''' <summary>
@@ -853,15 +857,6 @@ Partial Public Module Funzioni
             Return c
         End Function
 
-        Private Shared Function copy_repo(ByVal r As tREPO) As tREPO
-            Dim c As New tREPO
-            c.init(r.type)
-            c.lenTotal = r.lenTotal
-            For Each k As String In r.fileTABLE.Keys
-                c.add(k, r.fileTABLE(k), r.FileTABLE2(k))
-            Next
-            Return c
-        End Function
 #End Region
 
     End Class

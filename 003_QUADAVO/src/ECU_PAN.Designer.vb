@@ -103,7 +103,6 @@ Partial Class ECU_PAN
         '
         Me.slotMIU.Name = "slotMIU"
         Me.slotMIU.Size = New System.Drawing.Size(175, 22)
-        Me.slotMIU.Visible = False
         '
         'SLOT_3
         '

@@ -42,6 +42,8 @@ Public Class ECU_PAN
         updatePAN()
     End Sub
     Public Function setCONFIG() As DialogResult
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_ecu_proj(mEECU)
 
         myCFGECU = New ECU_CONFIG(mEECU)
         myCFGECU.ShowDialog()
@@ -639,6 +641,7 @@ Public Class ECU_PAN
 
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
+            ProjMan.restore_ecu_proj(mEECU)
 
             ' The panel name ends in "_n", where n is the slot number.
             Dim i As Integer = sender.Name.Split("_")(1)
@@ -986,6 +989,7 @@ Public Class ECU_PAN
 
         Globals.ObjManager.remove_ecu_pan()
         ProjMan.remove_ecu_from_project()
+        Globals.ObjManager.populate_tree()
         Globals.ObjManager.update_save_button()
         ' Disposed last, after the panel is taken out of the manager and the project, because this
         ' handler runs on the control being disposed.

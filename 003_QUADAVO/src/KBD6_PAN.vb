@@ -111,10 +111,10 @@ Public Class KBD6_PAN
     Private Sub EliminaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminaToolStripMenuItem.Click
         For i As Integer = 0 To (meKBD.keys.Count - 1)
             Dim tempKEY As kbd.tKey = meKBD.keys(i)
-            ' The scan stops at the first key of type 7 or 8, and later keys are not passed on.
+            ' A key of type 7 or 8 stops the deletion before the user is asked to confirm.
             If tempKEY.type = 7 Or tempKEY.type = 8 Then
                 MessageBox.Show(GetMess(384), GetMess(385), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Exit For
+                Exit Sub
             End If
             'rimuovo dalla master list e dalle liste dei vari bus
             ProjMan.remove_ex_pack_miu_config(tempKEY.exPACK, mius)

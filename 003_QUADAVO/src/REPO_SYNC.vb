@@ -3,8 +3,9 @@ Imports BEST_LIB
 
 ''' <summary>
 ''' Copies the files queued by the repository editors into Funzioni.repoSLUInfo, named by their
-''' id: NNN.slu for the SLU repository, NNN.zac for the ZAC one. Files already there are skipped.
-''' The queue is only read, because the editors still use it after a sync (Cancel, preview).
+''' id: NNN.slu for the SLU repository, NNN.zac for the ZAC one, replacing a file left under that
+''' id (an id freed by Cancel is given again). The queue is only read, because the editors still use
+''' it after a sync (Cancel, preview).
 ''' </summary>
 Public Class REPO_SYNC
 
@@ -25,10 +26,7 @@ Public Class REPO_SYNC
         Dim ext As String = ".zac"
         If repoTYPE = BEST_H.RepoType.SLU_REPO Then ext = ".slu"
 
-        Dim toCopy As New List(Of Strutture.WaveRepoInfo)
-        For Each w As Strutture.WaveRepoInfo In pathQueue
-            If Not File.Exists(Path.Combine(Funzioni.repoSLUInfo.FullName, w.id & ext)) Then toCopy.Add(w)
-        Next
+        Dim toCopy As New List(Of Strutture.WaveRepoInfo)(pathQueue)
         If toCopy.Count = 0 Then Exit Sub
 
         SYNC_BAR.Maximum = toCopy.Count
@@ -38,7 +36,7 @@ Public Class REPO_SYNC
         For Each w As Strutture.WaveRepoInfo In toCopy
             SYNC_LAB.Text = Path.GetFileName(w.path)
             Application.DoEvents()
-            File.Copy(w.path, Path.Combine(Funzioni.repoSLUInfo.FullName, w.id & ext))
+            File.Copy(w.path, Path.Combine(Funzioni.repoSLUInfo.FullName, w.id & ext), True)
             SYNC_BAR.Value += 1
         Next
 

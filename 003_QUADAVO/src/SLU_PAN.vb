@@ -33,6 +33,8 @@ Public Class SLU_PAN
         updatePAN()
     End Sub
     Public Function setCONFIG() As DialogResult
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_slu_proj(meSLU)
 
         myCFGSLU = New SLU_CONFIG(meSLU)
         myCFGSLU.ShowDialog()
@@ -535,6 +537,7 @@ Public Class SLU_PAN
     Private Sub Slot_Click(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles SLOT_7.MouseDown, SLOT_6.MouseDown, SLOT_5.MouseDown, SLOT_4.MouseDown, SLOT_3.MouseDown, SLOT_2.MouseDown
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
+            ProjMan.restore_slu_proj(meSLU)
 
             Dim i As Integer = sender.Name.Split("_")(1)
 

@@ -530,6 +530,10 @@ Public Class objects
                             .Text = GetMess(102) & " VVF - " & me_kbd.name
                         Case BEST_H.KbdType.VVFP
                             .Text = GetMess(102) & " VVFP - " & me_kbd.name
+                        Case BEST_H.KbdType.K13
+                            .Text = GetMess(102) & " ISP 1000 - " & me_kbd.name
+                        Case BEST_H.KbdType.K4
+                            .Text = GetMess(102) & " ATI 1000 - " & me_kbd.name
                         ' Types not listed here get a node with no text, but the node is still
                         ' added.
                         Case Else
@@ -563,6 +567,10 @@ Public Class objects
                             .Text = GetMess(102) & " VVF - " & me_kbd.name
                         Case BEST_H.KbdType.VVFP
                             .Text = GetMess(102) & " VVFP - " & me_kbd.name
+                        Case BEST_H.KbdType.K13
+                            .Text = GetMess(102) & " ISP 1000 - " & me_kbd.name
+                        Case BEST_H.KbdType.K4
+                            .Text = GetMess(102) & " ATI 1000 - " & me_kbd.name
                         Case Else
 
                     End Select
