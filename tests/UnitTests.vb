@@ -208,13 +208,20 @@ Public Class UnitTests
 
     <Test, Timeout(60000)>
     Public Sub CardsAreAddedEditedAndDeletedThroughTheEcuSlotMenu()
-        ' The slot menus offer no SAC: this one comes with the project, as from a loaded file.
-        Dim e As New ecu.tECU("1:2")
-        addZAC(2, e.slot, e.bus, False)
-        addSAC(3, e.slot, e.bus)
-        ProjMan.update_ecu_proj(e)
+        ProjMan.update_ecu_proj(New ecu.tECU("1:2"))
         open_main()
         Dim ep As Control = pan("ECU_2")
+
+        ' The slot menus offer no SAC: the ZAC editor names one for the empty slot to its right.
+        Answer(Of ZAC_CONFIG)(Sub(f)
+                                  Dim c As ZACCFG_CTL = Child(Of ZACCFG_CTL)(f)
+                                  CType(Fld(c, "SAC_NAME"), TextBox).Text = "Ampli"
+                                  Click(c, "OK_BUT")
+                              End Sub)
+        slot_menu(ep, 2, "slotZACA")
+        Dim s As sac.tSAC = ProjMan.get_ecu(0).slot(3)
+        Assert.AreEqual("Ampli", s.name)
+        Assert.AreEqual("1:2:2", s.slotZac)
 
         Answer(Of SAC_CONFIG)(Sub(f)
                                   Dim c As SACCFG_CTL = Child(Of SACCFG_CTL)(f)

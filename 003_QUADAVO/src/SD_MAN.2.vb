@@ -38,7 +38,7 @@ Public Class SD_MAN
             Dim st As String = DRV_COMBO.SelectedItem.ToString()
             ' The drive root is read back from the display text built in populate_list, so that
             ' text must keep the drive name before the first "-".
-            Dim dirdest As String = st.Split(New [Char]() {"-"c}).First()
+            Dim dirdest As String = st.Split(New [Char]() {"-"c}).First().Trim()
             Dim SdDir As New IO.DirectoryInfo(dirdest)
             Me.Cursor = Cursors.WaitCursor
             Dim sdInfo As New DriveInfo(SdDir.FullName)

@@ -36,6 +36,8 @@ Partial Class ZACCFG_CTL
         Me.ZAC_NAME_LAB = New System.Windows.Forms.Label()
         Me.ZAC_NAME = New System.Windows.Forms.TextBox()
         Me.ZAC_TYPE_LAB = New System.Windows.Forms.Label()
+        Me.SAC_NAME_LAB = New System.Windows.Forms.Label()
+        Me.SAC_NAME = New System.Windows.Forms.TextBox()
         Me.EN_LINE_CTRL = New System.Windows.Forms.CheckBox()
         Me.EN_SECONDA_LINEA = New System.Windows.Forms.CheckBox()
         Me.EN_LINE2_CTRL = New System.Windows.Forms.CheckBox()
@@ -79,6 +81,8 @@ Partial Class ZACCFG_CTL
         Me.GRP_INFO.Controls.Add(Me.ZAC_NAME_LAB)
         Me.GRP_INFO.Controls.Add(Me.ZAC_NAME)
         Me.GRP_INFO.Controls.Add(Me.ZAC_TYPE_LAB)
+        Me.GRP_INFO.Controls.Add(Me.SAC_NAME_LAB)
+        Me.GRP_INFO.Controls.Add(Me.SAC_NAME)
         Me.GRP_INFO.Location = New System.Drawing.Point(4, 4)
         Me.GRP_INFO.Margin = New System.Windows.Forms.Padding(4)
         Me.GRP_INFO.Name = "GRP_INFO"
@@ -244,6 +248,24 @@ Partial Class ZACCFG_CTL
         Me.ZAC_TYPE_LAB.Size = New System.Drawing.Size(40, 17)
         Me.ZAC_TYPE_LAB.TabIndex = 4
         Me.ZAC_TYPE_LAB.Text = "ZAC"
+        '
+        'SAC_NAME_LAB
+        '
+        Me.SAC_NAME_LAB.AutoSize = True
+        Me.SAC_NAME_LAB.Location = New System.Drawing.Point(150, 72)
+        Me.SAC_NAME_LAB.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.SAC_NAME_LAB.Name = "SAC_NAME_LAB"
+        Me.SAC_NAME_LAB.Size = New System.Drawing.Size(70, 17)
+        Me.SAC_NAME_LAB.TabIndex = 5
+        Me.SAC_NAME_LAB.Text = "SAC name"
+        '
+        'SAC_NAME
+        '
+        Me.SAC_NAME.Location = New System.Drawing.Point(150, 91)
+        Me.SAC_NAME.Margin = New System.Windows.Forms.Padding(4)
+        Me.SAC_NAME.Name = "SAC_NAME"
+        Me.SAC_NAME.Size = New System.Drawing.Size(150, 22)
+        Me.SAC_NAME.TabIndex = 6
         '
         'EN_LINE_CTRL
         '
@@ -569,6 +591,8 @@ Partial Class ZACCFG_CTL
     Friend WithEvents ZAC_NAME_LAB As System.Windows.Forms.Label
     Friend WithEvents ZAC_NAME As System.Windows.Forms.TextBox
     Friend WithEvents ZAC_TYPE_LAB As System.Windows.Forms.Label
+    Friend WithEvents SAC_NAME_LAB As System.Windows.Forms.Label
+    Friend WithEvents SAC_NAME As System.Windows.Forms.TextBox
     Friend WithEvents EN_LINE_CTRL As System.Windows.Forms.CheckBox
     Friend WithEvents EN_SECONDA_LINEA As System.Windows.Forms.CheckBox
     Friend WithEvents EN_LINE2_CTRL As System.Windows.Forms.CheckBox

@@ -2,8 +2,9 @@ Imports BEST_LIB
 Imports BEST_LIB.Funzioni
 
 ''' <summary>
-''' Settings panel for one zone card (ZAC A or AB). The SAC and MML passed in are handed back
-''' unchanged with the result; the caller decides what to do with them.
+''' Settings panel for one zone card (ZAC A or AB). The MML passed in is handed back unchanged
+''' with the result; the SAC gets a name here for the empty slot to the right. The caller decides
+''' what to do with them.
 ''' </summary>
 Public Class ZACCFG_CTL
 
@@ -51,6 +52,7 @@ Public Class ZACCFG_CTL
         GRP_INFO.Text = GetMess(124)
         ZAC_BUS_LAB.Text = GetMess(159) & ":"
         ZAC_NAME_LAB.Text = GetMess(144)
+        SAC_NAME_LAB.Text = GetMess(79)
         CANC_BUT.Text = GetMess(25)
 
         GRP_CTRL.Text = GetMess(381)
@@ -93,6 +95,8 @@ Public Class ZACCFG_CTL
         ' The MML box is offered only on an even slot; the caller adds or removes the MML.
         EN_MML.Enabled = meZAC.abilita_box_mml
         EN_MML.Checked = meZAC.en_mml
+        SAC_NAME.Text = meSAC.name
+        update_sac()
 
         LoadAutoVolRadioBut()
 
@@ -148,8 +152,30 @@ Public Class ZACCFG_CTL
         meZAC.gpi_1 = PAN_GPI.getGPI(1)
     End Sub
 
+    ''' <summary>
+    ''' The callers put a named SAC in the slot to the right, replacing what is there, so a name
+    ''' is taken only when that slot is empty (GetNextMML gave the MML the name "") and the MML
+    ''' box, which would put an MML there, is off.
+    ''' </summary>
+    Sub update_sac()
+        SAC_NAME.Enabled = Not IsNothing(meMML.name) AndAlso meMML.name = "" AndAlso Not EN_MML.Checked
+    End Sub
+
+    Private Sub EN_MML_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EN_MML.CheckedChanged
+        update_sac()
+    End Sub
+
     Public Sub ok_pressed()
         save_state()
+        ' A new SAC for the slot to the right, its master being this ZAC ("x:y:n" gives
+        ' "x:y:n+1"); autovol is the same bit the compiler sets for the ZAC's auto volume.
+        If SAC_NAME.Enabled And SAC_NAME.Text <> "" Then
+            Dim b As String() = meZAC.bus.Split(":")
+            meSAC.name = SAC_NAME.Text
+            meSAC.slotZac = meZAC.bus
+            meSAC.fakeBus = b(0) & ":" & b(1) & ":" & (CInt(b(2)) + 1).ToString
+            meSAC.autovol = meZAC.auto_vol > 0
+        End If
         RaiseEvent result(Windows.Forms.DialogResult.OK, meZAC, meSAC, meMML)
     End Sub
 
