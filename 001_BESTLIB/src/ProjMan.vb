@@ -741,51 +741,10 @@ Partial Public Module Funzioni
             Return c
         End Function
 
-        ''' <summary>
-        ''' Le schede come in tSLU: un elemento BUS... per scheda, con Type ZAC/SAC/MML/MIU.
-        ''' </summary>
-        Private Shared Sub save_slots(ByVal writer As XmlTextWriter, ByVal slots As Hashtable)
-            For Each card As Object In slots.Values
-                If TypeOf card Is tZAC Then
-                    CType(card, tZAC).save_xml(writer)
-                ElseIf TypeOf card Is tSAC Then
-                    CType(card, tSAC).save_xml(writer)
-                ElseIf TypeOf card Is tMML Then
-                    CType(card, tMML).save_xml(writer)
-                ElseIf TypeOf card Is tMIU Then
-                    CType(card, tMIU).save_xml(writer)
-                End If
-            Next
-        End Sub
-
-        Private Shared Function load_slots(ByVal n As XmlNode) As Hashtable
-            Dim slots As New Hashtable
-            For Each aSlot As XmlNode In n.ChildNodes
-                Dim slot As Integer = CInt(aSlot.Name.Substring(3).Split("_"c)(2))
-                Select Case aSlot("Type").InnerText
-                    Case "ZAC"
-                        Dim z As New tZAC
-                        z.load_xml(aSlot)
-                        slots.Add(slot, z)
-                    Case "SAC"
-                        Dim s As New tSAC
-                        s.load_xml(aSlot)
-                        slots.Add(slot, s)
-                    Case "MML"
-                        Dim m As New tMML
-                        m.load_xml(aSlot)
-                        slots.Add(slot, m)
-                    Case "MIU"
-                        Dim m As New tMIU
-                        m.load_xml(aSlot)
-                        slots.Add(slot, m)
-                End Select
-            Next
-            Return slots
-        End Function
-
         Private Shared Function copy_slots(ByVal slots As Hashtable) As Hashtable
-            Return load_slots(to_xml(Sub(w) save_slots(w, slots)))
+            Dim h As New Hashtable
+            load_slot_cards(to_xml(Sub(w) save_slot_cards(w, slots)), h)
+            Return h
         End Function
 
         Private Shared Function copy_card(ByVal card As Object) As Object

@@ -82,29 +82,7 @@ Public Module ecu
             yPOS = myOpEcu("Info")("Y_POS").InnerText
             hasBCK = myOpEcu("Info")("HasBCK").InnerText = "True"
             If slot Is Nothing Then slot = New Hashtable()
-            ' Come in tSLU: il terzo campo del nome dell'elemento e' lo slot.
-            For i As Integer = 0 To myOpEcu("Slots").ChildNodes.Count - 1
-                Dim aSlot As XmlNode = myOpEcu("Slots").ChildNodes(i)
-                Dim addrS As String = aSlot.Name.Replace("_", ":").Substring(3)
-                Dim SType As String = aSlot("Type").InnerText
-                If SType = "ZAC" Then
-                    Dim aZAC As New zac.tZAC
-                    aZAC.load_xml(aSlot)
-                    slot.Add(CInt(addrS.Split(":"c)(2)), aZAC)
-                ElseIf SType = "SAC" Then
-                    Dim aSAC As New sac.tSAC
-                    aSAC.load_xml(aSlot)
-                    slot.Add(CInt(addrS.Split(":"c)(2)), aSAC)
-                ElseIf SType = "MML" Then
-                    Dim AMML As New mml.tMML
-                    AMML.load_xml(aSlot)
-                    slot.Add(CInt(addrS.Split(":"c)(2)), AMML)
-                ElseIf SType = "MIU" Then
-                    Dim AMIU As New miu.tMIU
-                    AMIU.load_xml(aSlot)
-                    slot.Add(CInt(addrS.Split(":"c)(2)), AMIU)
-                End If
-            Next
+            load_slot_cards(myOpEcu("Slots"), slot)
         End Sub
 
         Public Sub save_xml(ByRef writer As XmlTextWriter)
@@ -124,23 +102,55 @@ Public Module ecu
             writer.WriteEndElement()
 
             writer.WriteStartElement("Slots")
-            For Each aSlot As Object In slot.Values
-                If TypeOf (aSlot) Is zac.tZAC Then
-                    Dim aZAC As zac.tZAC = aSlot
-                    aZAC.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is sac.tSAC Then
-                    Dim aSAC As sac.tSAC = aSlot
-                    aSAC.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is mml.tMML Then
-                    Dim AMML As mml.tMML = aSlot
-                    AMML.save_xml(writer)
-                ElseIf TypeOf (aSlot) Is miu.tMIU Then
-                    Dim AMIU As miu.tMIU = aSlot
-                    AMIU.save_xml(writer)
-                End If
-            Next
+            save_slot_cards(writer, slot)
             writer.WriteEndElement()
         End Sub
     End Structure
+
+    ''' <summary>
+    ''' Le schede di una tabella di slot come le scrive tSLU: un elemento BUS... per scheda, con
+    ''' Type ZAC/SAC/MML/MIU.
+    ''' </summary>
+    Friend Sub save_slot_cards(ByVal writer As XmlTextWriter, ByVal slots As Hashtable)
+        For Each aSlot As Object In slots.Values
+            If TypeOf (aSlot) Is zac.tZAC Then
+                CType(aSlot, zac.tZAC).save_xml(writer)
+            ElseIf TypeOf (aSlot) Is sac.tSAC Then
+                CType(aSlot, sac.tSAC).save_xml(writer)
+            ElseIf TypeOf (aSlot) Is mml.tMML Then
+                CType(aSlot, mml.tMML).save_xml(writer)
+            ElseIf TypeOf (aSlot) Is miu.tMIU Then
+                CType(aSlot, miu.tMIU).save_xml(writer)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Aggiunge a slots le schede scritte da save_slot_cards; come in tSLU, il terzo campo del
+    ''' nome dell'elemento e' lo slot.
+    ''' </summary>
+    Friend Sub load_slot_cards(ByVal n As XmlNode, ByVal slots As Hashtable)
+        For Each aSlot As XmlNode In n.ChildNodes
+            Dim slotINT As Integer = CInt(aSlot.Name.Replace("_", ":").Substring(3).Split(":"c)(2))
+            Select Case aSlot("Type").InnerText
+                Case "ZAC"
+                    Dim aZAC As New zac.tZAC
+                    aZAC.load_xml(aSlot)
+                    slots.Add(slotINT, aZAC)
+                Case "SAC"
+                    Dim aSAC As New sac.tSAC
+                    aSAC.load_xml(aSlot)
+                    slots.Add(slotINT, aSAC)
+                Case "MML"
+                    Dim AMML As New mml.tMML
+                    AMML.load_xml(aSlot)
+                    slots.Add(slotINT, AMML)
+                Case "MIU"
+                    Dim AMIU As New miu.tMIU
+                    AMIU.load_xml(aSlot)
+                    slots.Add(slotINT, AMIU)
+            End Select
+        Next
+    End Sub
 
 End Module

@@ -261,9 +261,4 @@ Public Class BEST_MAIN
         create_panels()
     End Sub
 
-    ' The panels' delete handlers remove their panel after the unit: the tree follows the drawing.
-    Private Sub areaBAM_ControlRemoved(ByVal sender As Object, ByVal e As ControlEventArgs) Handles areaBAM.ControlRemoved
-        ObjManager.populate_tree()
-    End Sub
-
 End Class

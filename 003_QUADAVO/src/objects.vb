@@ -111,6 +111,8 @@ Public Class objects
         Dim me_okey As String
         me_okey = "K" & CStr(kbdCFG.uniqueID)
         Area.Controls.RemoveByKey(me_okey)
+        ' The keyboard has already left the project: the tree follows.
+        populate_tree()
     End Sub
     ''' <summary>
     ''' Removes the panel numbered one above the current ecu_count. The project must therefore drop
