@@ -50,39 +50,6 @@ Public Class KeyboardTests
         If unlock Then ObjManager.unlock_buttons()
     End Sub
 
-    ''' <summary>A designer field (Friend) or private field of o by name.</summary>
-    Private Shared Function Fld(ByVal o As Object, ByVal name As String) As Object
-        Dim t As Type = o.GetType()
-        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
-        Do While t IsNot Nothing
-            Dim p As PropertyInfo = t.GetProperty(name, flags Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-            Dim f As FieldInfo = t.GetField(name, flags Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(o)
-            t = t.BaseType
-        Loop
-        Throw New ArgumentException(name)
-    End Function
-
-    Private Shared Sub Click(ByVal o As Object, ByVal name As String)
-        Dim c As Object = Fld(o, name)
-        If TypeOf c Is ToolStripItem Then CType(c, ToolStripItem).PerformClick() Else Raise(c, "OnClick")
-    End Sub
-
-    ''' <summary>Raises a control's event as the user's mouse would (OnClick, OnDoubleClick).</summary>
-    Private Shared Sub Raise(ByVal c As Object, ByVal method As String)
-        c.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function Child(Of T As Control)(ByVal parent As Control) As T
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then Return CType(c, T)
-            Dim r As T = Child(Of T)(c)
-            If r IsNot Nothing Then Return r
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>
     ''' Runs act from the dialog's own message loop, after Ui's timer has returned: what act opens
     ''' (a nested dialog, a message box) is then answered by the timer too.

@@ -44,14 +44,6 @@ Public Class ProgramTests
         If Directory.Exists(dev) Then Directory.Delete(dev, True)
     End Sub
 
-    ''' <summary>A control or item of a form, by its designer field name (Friend outside QUADAVO).</summary>
-    Private Function ctl(ByVal owner As Object, ByVal name As String) As Object
-        Dim flags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Dim p = owner.GetType().GetProperty(name, flags)
-        If p IsNot Nothing Then Return p.GetValue(owner)
-        Return owner.GetType().GetField(name, flags).GetValue(owner)
-    End Function
-
     ''' <summary>A form of the program made as its opener makes it (Friend classes too).</summary>
     Private Function make(ByVal typeName As String, ByVal ParamArray args() As Object) As Form
         Return Activator.CreateInstance(GetType(BEST_MAIN).Assembly.GetType("QUADAVO." & typeName), args)
@@ -134,9 +126,9 @@ Public Class ProgramTests
     Public Sub NewProjectOpensTheProjectWindowThatSavesReopensAndReturnsToTheStart()
         Dim name As String = "qprog_" & Guid.NewGuid().ToString("N")
         Ui.WhenShown(Of INFO_CONFIG)(Sub(f)
-                                         ctl(f, "PROJNAME").Text = name
-                                         ctl(f, "PROJPWD").Text = PWD
-                                         ctl(f, "OK_BUT").PerformClick()
+                                         Fld(f, "PROJNAME").Text = name
+                                         Fld(f, "PROJPWD").Text = PWD
+                                         Fld(f, "OK_BUT").PerformClick()
                                      End Sub)
         pm.new_project()
         Ui.Pump(50)
@@ -144,18 +136,18 @@ Public Class ProgramTests
         Dim w As BEST_MAIN = main_window()
         Assert.IsFalse(pm.Visible)
         Assert.AreEqual(name, projectDIR.Name)
-        Assert.IsTrue(CType(ctl(w, "areaBAM"), Panel).Controls.ContainsKey("MainSLU"))
-        Assert.Greater(CType(ctl(w, "LIST_TREE"), TreeView).Nodes.Count, 0)
+        Assert.IsTrue(CType(Fld(w, "areaBAM"), Panel).Controls.ContainsKey("MainSLU"))
+        Assert.Greater(CType(Fld(w, "LIST_TREE"), TreeView).Nodes.Count, 0)
 
         ' Unlocked with the project's password, an added ECU enables the save button.
         Ui.WhenShown(Of LOGIN_CFG)(Sub(f)
-                                       ctl(f, "PasswordTextBox").Text = PWD
-                                       ctl(f, "OK").PerformClick()
+                                       Fld(f, "PasswordTextBox").Text = PWD
+                                       Fld(f, "OK").PerformClick()
                                    End Sub)
-        CType(ctl(w, "LOGIN_BUT"), ToolStripItem).PerformClick()
-        CType(ctl(w, "ADDECU_BUT"), ToolStripItem).PerformClick()
-        CType(ctl(w, "SAVE_BUT"), ToolStripItem).PerformClick()
-        Assert.IsFalse(CType(ctl(w, "SAVE_BUT"), ToolStripItem).Enabled)
+        CType(Fld(w, "LOGIN_BUT"), ToolStripItem).PerformClick()
+        CType(Fld(w, "ADDECU_BUT"), ToolStripItem).PerformClick()
+        CType(Fld(w, "SAVE_BUT"), ToolStripItem).PerformClick()
+        Assert.IsFalse(CType(Fld(w, "SAVE_BUT"), ToolStripItem).Enabled)
 
         w.Close()
         Ui.Pump(50)
@@ -167,8 +159,8 @@ Public Class ProgramTests
         Ui.Pump(50)
         w = main_window()
         Assert.AreEqual(1, ProjMan.ecu_count)
-        Assert.IsTrue(CType(ctl(w, "areaBAM"), Panel).Controls.ContainsKey("MainSLU"))
-        Assert.AreEqual(2, CType(ctl(w, "areaBAM"), Panel).Controls.Count)
+        Assert.IsTrue(CType(Fld(w, "areaBAM"), Panel).Controls.ContainsKey("MainSLU"))
+        Assert.AreEqual(2, CType(Fld(w, "areaBAM"), Panel).Controls.Count)
     End Sub
 
     ' ---------------------------------------------------------------- issue 6: device jobs
@@ -224,7 +216,7 @@ Public Class ProgramTests
         Dim c As Form = make("COMPROGRAM_MAN", False)
         Ui.Pump(50)
         Assert.Contains(GetMess(287), Ui.boxes)
-        StringAssert.Contains("manca", ctl(c, "progrStatLab").Text)
+        StringAssert.Contains("manca", Fld(c, "progrStatLab").Text)
         Assert.IsFalse(binDIR.Exists AndAlso binDIR.GetFiles("*.bin").Any())
         c.Dispose()
 
@@ -260,13 +252,13 @@ Public Class ProgramTests
         open_new_project()
 
         Dim f As LOG_CFG = New LOG_CFG()
-        Dim items As ListView.ListViewItemCollection = CType(ctl(f, "LOG_LST"), ListView).Items
+        Dim items As ListView.ListViewItemCollection = CType(Fld(f, "LOG_LST"), ListView).Items
         Dim first() As String = items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(i) i.Text).ToArray()
         Assert.AreEqual({"0", "ZAC LINE FAIL", "2:2", New Date(2024, 5, 6, 10, 20, 30).ToString(), "0x1234"}, first.Take(5).ToArray())
         Assert.AreEqual("Linea", first(5).TrimEnd(ChrW(0)))
         Assert.AreEqual("SYS POWER ON", items(1).SubItems(1).Text)
 
-        CType(ctl(f, "EXP_BUT"), Button).PerformClick()
+        CType(Fld(f, "EXP_BUT"), Button).PerformClick()
         Dim lines() As String = File.ReadAllLines(Path.Combine(projectDIR.FullName, "Logs.txt"))
         StringAssert.Contains(New Date(2024, 5, 6, 10, 20, 30).ToString() & vbTab & "ZAC LINE FAIL", lines(0))
         StringAssert.Contains(New Date(2024, 5, 7, 8, 0, 0).ToString() & vbTab & "SYS POWER ON", lines(1))
@@ -286,7 +278,7 @@ Public Class ProgramTests
     <Test, Timeout(60000)>
     Public Sub OnlineButtonFollowsTheDevice()
         Dim w As BEST_MAIN = open_new_project()
-        Dim online As ToolStripItem = ctl(w, "ONLINE_BUT")
+        Dim online As ToolStripItem = Fld(w, "ONLINE_BUT")
         Assert.IsTrue(online.Enabled)
         Assert.AreEqual(SERIAL, serialID)
         UsbManager.disconnect()
@@ -298,9 +290,9 @@ Public Class ProgramTests
     Public Sub KeyRequestHoldsTheSerialNumberAndTheOption()
         open_new_project()
         Ui.WhenShown(Of SWKEY_ASK)(Sub(f)
-                                       ctl(f, "EN_VIRTUAL_KBD").Checked = True
+                                       Fld(f, "EN_VIRTUAL_KBD").Checked = True
                                        Try
-                                           ctl(f, "OK_BUT").PerformClick()
+                                           Fld(f, "OK_BUT").PerformClick()
                                        Catch ex As ComponentModel.Win32Exception
                                            ' Mono here opens no .txt with the desktop's program
                                            ' (Access denied); the request is written before.
@@ -319,13 +311,13 @@ Public Class ProgramTests
     Public Sub AnEnteredKeyIsRefusedByTheDevice()
         open_new_project()
         Ui.WhenShown(Of SWKEY_CFG)(Sub(f)
-                                       ctl(f, "PWD_0").Text = "000AA"
-                                       ctl(f, "PWD_1").Text = "00000"
-                                       ctl(f, "PWD_2").Text = "00000"
-                                       ctl(f, "PWD_3").Text = "00000"
+                                       Fld(f, "PWD_0").Text = "000AA"
+                                       Fld(f, "PWD_1").Text = "00000"
+                                       Fld(f, "PWD_2").Text = "00000"
+                                       Fld(f, "PWD_3").Text = "00000"
                                        ' Clicked from the dialog's own loop: the refusal box is answered by Ui's timer.
                                        f.BeginInvoke(Sub()
-                                                         ctl(f, "UNL_BUT").PerformClick()
+                                                         Fld(f, "UNL_BUT").PerformClick()
                                                          f.Close()
                                                      End Sub)
                                    End Sub)

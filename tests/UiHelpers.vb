@@ -61,4 +61,37 @@ Module Ui
         poll.Start()
     End Sub
 
+    ''' <summary>A designer field (Friend) or private field of o by name.</summary>
+    Public Function Fld(ByVal o As Object, ByVal name As String) As Object
+        Dim t As Type = o.GetType()
+        Const flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Do While t IsNot Nothing
+            Dim p As Reflection.PropertyInfo = t.GetProperty(name, flags Or Reflection.BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+            Dim f As Reflection.FieldInfo = t.GetField(name, flags Or Reflection.BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            t = t.BaseType
+        Loop
+        Throw New ArgumentException(name)
+    End Function
+
+    Public Sub Click(ByVal o As Object, ByVal name As String)
+        Dim c As Object = Fld(o, name)
+        If TypeOf c Is ToolStripItem Then CType(c, ToolStripItem).PerformClick() Else Raise(c, "OnClick")
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's mouse would (OnClick, OnDoubleClick).</summary>
+    Public Sub Raise(ByVal c As Object, ByVal method As String)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Public Function Child(Of T As Control)(ByVal parent As Control) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then Return CType(c, T)
+            Dim r As T = Child(Of T)(c)
+            If r IsNot Nothing Then Return r
+        Next
+        Return Nothing
+    End Function
+
 End Module
