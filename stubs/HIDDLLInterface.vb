@@ -4,7 +4,8 @@
 ' QUADAVO_DEVICE, else <temp>/quadavo_device):
 '   serial      decimal serial number (command 35; written as 1234567 when missing)
 '   options     decimal option bits (command 36; 0 = no software option unlocked)
-'   time.bin    the 8 time bytes last set (command 33)
+'   time.bin    the 8 time bytes last set (command 33); command 34 answers them advanced by the
+'               time since the file was written (the machine's time when it was never set)
 '   log.bin     the event log, 32-byte records, one per page (command 38)
 '   EP/DP/AB/EV/SC/KB/SLU_CFG.bin   the tables, rows appended by the table commands 6-32
 ' Command 37 (software-key unlock) is always refused.
@@ -111,6 +112,9 @@ Module HIDDLLInterface
             Case 33
                 File.WriteAllBytes(state_file("time.bin"), payload.Take(8).ToArray())
                 Return True
+            Case 34
+                answer = read_clock()
+                Return True
             Case 35
                 If Not File.Exists(state_file("serial")) Then File.WriteAllText(state_file("serial"), "1234567")
                 answer = BitConverter.GetBytes(CInt(File.ReadAllText(state_file("serial")).Trim()))
@@ -134,6 +138,19 @@ Module HIDDLLInterface
                 ' 37 (unlock) and every command the device does not know are refused.
                 Return False
         End Select
+    End Function
+
+    ' The device's clock in the layout of command 33: sec, min, hour, weekday, day, month, year (2 bytes LE).
+    Private Function read_clock() As Byte()
+        Dim t As Date = Now
+        Dim f As String = state_file("time.bin")
+        If File.Exists(f) Then
+            Dim b() As Byte = File.ReadAllBytes(f)
+            t = New Date(BitConverter.ToUInt16(b, 6), b(5), b(4), b(2), b(1), b(0)) + (Now - File.GetLastWriteTime(f))
+        End If
+        Dim answer() As Byte = {CByte(t.Second), CByte(t.Minute), CByte(t.Hour), CByte(t.DayOfWeek), CByte(t.Day), CByte(t.Month), 0, 0}
+        Array.Copy(BitConverter.GetBytes(CUShort(t.Year)), 0, answer, 6, 2)
+        Return answer
     End Function
 
     ' op: 0 count, 1 save (append a row), 2 erase, 3 read the row at index.

@@ -27,9 +27,12 @@ Public Class FunzioniTests
         Assert.AreEqual("12345", decPWD(enc))
         Assert.AreEqual("", encPWD(""))
         Assert.AreEqual("", decPWD("-"))
-        Assert.IsTrue(ValidatePWD("1234", 4))
-        Assert.IsFalse(ValidatePWD("12a4", 4))
-        Assert.IsFalse(ValidatePWD("12345", 4))
+        ' a password is exactly nDigits digits 0-9
+        Assert.IsTrue(ValidatePWD("12345", 5))
+        Assert.IsFalse(ValidatePWD("1234", 5))
+        Assert.IsFalse(ValidatePWD("123456", 5))
+        Assert.IsFalse(ValidatePWD("12a45", 5))
+        Assert.IsFalse(ValidatePWD("", 5))
     End Sub
 
     <Test>

@@ -442,7 +442,11 @@ Public Class KeyboardTests
                                                      CType(Fld(f, "EN_VIRTUAL_KBD"), CheckBox).Checked = True
                                                      Click(f, "OK_BUT")
                                                  End Sub))
+        Dim save As ToolStripItem = Fld(main, "SAVE_BUT")
+        Assert.IsFalse(save.Enabled)
         Click(main, "UNL_BUT")
+        ' the changed flags are a change of the project
+        Assert.IsTrue(save.Enabled)
         Assert.IsTrue(ProjMan.get_swkey_status("ZAC_MSG"))
         Assert.IsTrue(ProjMan.get_swkey_status("REC_KBD"))
         Assert.IsTrue(ProjMan.get_swkey_status("VIRTUAL_KBD"))

@@ -9,7 +9,7 @@ Imports QUADAVO
 <TestFixture>
 Public Class ProgramTests
 
-    Private Const PWD As String = "4321"
+    Private Const PWD As String = "54321"
     Private Const SERIAL As String = "2345678"
     Private dev As String
     Private pm As preMain
@@ -265,10 +265,15 @@ Public Class ProgramTests
     End Sub
 
     <Test, Timeout(60000)>
-    Public Sub TheClockIsSetToNow()
+    Public Sub TheClockShowsTheDeviceTimeAndIsSetToNow()
         open_new_project()
+        ' the device's clock was set to 6 May 2024 10:20:30 (a Monday) just now
+        Directory.CreateDirectory(dev)
+        File.WriteAllBytes(Path.Combine(dev, "time.bin"), {30, 20, 10, 1, 6, 5, 232, 7})
         Ui.WhenShown(Of timeMAN)(Sub(f) f.Close())
         Dim t As New timeMAN
+        Dim shown As Date = Date.Parse(CType(Fld(t, "Label1"), Label).Text)
+        Assert.That(shown, [Is].EqualTo(New Date(2024, 5, 6, 10, 20, 30)).Within(TimeSpan.FromSeconds(5)))
         t.ShowDialog()
         Dim sent() As Byte = File.ReadAllBytes(Path.Combine(dev, "time.bin"))
         Assert.That(extractTime(sent, 0), [Is].EqualTo(Now).Within(TimeSpan.FromSeconds(5)))

@@ -254,12 +254,12 @@ Public Class RepoTests
     End Sub
 
     ''' <summary>
-    ''' Cancel leaves no entry of what was added; a file added afterwards takes the freed id and
-    ''' its own content is what the repository folder holds under it.
+    ''' Cancel leaves no entry nor file of what was added; a file added afterwards takes the freed
+    ''' id, and a message added and removed before OK leaves no file while the others keep theirs.
     ''' </summary>
     <Test, Timeout(60000)>
-    Public Sub CancelLeavesNoEntry()
-        Ui.AnswerBoxes(DialogResult.OK)
+    Public Sub CancelledAndRemovedMessagesLeaveNoFile()
+        Ui.AnswerBoxes(DialogResult.Yes)
         Dim wavA As String = make_wav("uno.wav", 32000, 8, 0.5)
         Dim wavB As String = make_wav("due.wav", 32000, 8, 0.25)
         Dim listed As String() = Nothing
@@ -271,15 +271,23 @@ Public Class RepoTests
             End Sub, Nothing, listed)
         CollectionAssert.IsEmpty(listed)
         CollectionAssert.IsEmpty(zac_repo().list_of_mnemokeys)
+        Assert.IsFalse(repo_file("000.zac").Exists)
 
         choose_zac_message(
             Sub(r)
                 answer_add(wavB, "due")
                 Click(r, "ADD_FILE_BUT")
+                answer_add(wavA, "tre")
+                Click(r, "ADD_FILE_BUT")
+                Ctl(Of ListBox)(r, "FILE_LIST").SelectedItem = "tre"
+                Click(r, "DEL_FILE_BUT")
                 Click(r, "OK_BUT")
             End Sub, Nothing, listed)
         Assert.AreEqual("000", zac_repo().seek_id_by_mnemokey("due"))
+        CollectionAssert.AreEqual({"due"}, zac_repo().list_of_mnemokeys)
         CollectionAssert.AreEqual(File.ReadAllBytes(wavB), File.ReadAllBytes(repo_file("000.zac").FullName))
+        Assert.IsFalse(repo_file("001.zac").Exists)
+        Assert.IsTrue(repo_file("msg_zac.conf").Exists)
     End Sub
 
     ''' <summary>

@@ -151,10 +151,10 @@ Partial Public Module Funzioni
     End Function
 
     ''' <summary>
-    ''' Una password valida ha al massimo nDigits cifre (vuota = nessuna password).
+    ''' Una password valida ha esattamente nDigits cifre 0-9.
     ''' </summary>
     Public Function ValidatePWD(ByVal pwd As String, ByVal nDigits As Integer) As Boolean
-        Return pwd.Length <= nDigits And pwd.All(Function(c) Char.IsDigit(c))
+        Return pwd.Length = nDigits And pwd.All(Function(c) c >= "0"c And c <= "9"c)
     End Function
 #End Region
 

@@ -34,7 +34,7 @@ Partial Public Module Funzioni
         Private Shared myALLGRPS As Dictionary(Of Long, tGRP)
         Private Shared mySWKEYS As Dictionary(Of String, Boolean)
         Private Shared myINFO As tINFO
-        'password utente 2 e 3 dello SLU (al massimo 4 cifre)
+        'password utente 2 e 3 dello SLU (4 cifre)
         Public Shared pwd_2 As String
         Public Shared pwd_3 As String
 

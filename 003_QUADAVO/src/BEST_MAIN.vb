@@ -229,7 +229,7 @@ Public Class BEST_MAIN
 
     Private Sub DIAL_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DIAL_BUT.Click
         Dim tmpform As New DIAL_SEL
-        tmpform.ShowDialog()
+        If tmpform.ShowDialog() = DialogResult.OK Then ObjManager.update_save_button()
     End Sub
 
     Private Sub DEFZAC_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DEFZAC_BUT.Click
@@ -244,13 +244,16 @@ Public Class BEST_MAIN
     End Sub
 
     Private Sub UNI_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UNI_BUT.Click
+        ' UNI_CFG's OK stores the passwords and disposes the form without a DialogResult.
+        Dim old() As String = {ProjMan.pwd_2, ProjMan.pwd_3}
         Dim tmpform As New UNI_CFG
         tmpform.ShowDialog()
+        If old(0) <> ProjMan.pwd_2 Or old(1) <> ProjMan.pwd_3 Then ObjManager.update_save_button()
     End Sub
 
     Private Sub UNL_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UNL_BUT.Click
         Dim tmpform As New UNL_CFG
-        tmpform.ShowDialog()
+        If tmpform.ShowDialog() = DialogResult.OK Then ObjManager.update_save_button()
     End Sub
 
     Private Sub ICONS_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ICONS_BUT.Click

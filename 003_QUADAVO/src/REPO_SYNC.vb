@@ -5,7 +5,7 @@ Imports BEST_LIB
 ''' Copies the files queued by the repository editors into Funzioni.repoSLUInfo, named by their
 ''' id: NNN.slu for the SLU repository, NNN.zac for the ZAC one, replacing a file left under that
 ''' id (an id freed by Cancel is given again). The queue is only read, because the editors still use
-''' it after a sync (Cancel, preview).
+''' it after a sync (Cancel, preview). Message files of ids no longer in the repository are deleted.
 ''' </summary>
 Public Class REPO_SYNC
 
@@ -26,7 +26,13 @@ Public Class REPO_SYNC
         Dim ext As String = ".zac"
         If repoTYPE = BEST_H.RepoType.SLU_REPO Then ext = ".slu"
 
-        Dim toCopy As New List(Of Strutture.WaveRepoInfo)(pathQueue)
+        ' The editors share the project's repository tables: an entry removed there (or dropped by
+        ' Cancel) is not copied again, and its message file NNN.ext goes from the folder.
+        Dim repo As sd.tREPO = ProjMan.get_repo(repoTYPE)
+        Dim toCopy As New List(Of Strutture.WaveRepoInfo)(pathQueue.Where(Function(w) repo.seek_mnemokey_by_id(w.id) <> ""))
+        For Each f As FileInfo In Funzioni.repoSLUInfo.GetFiles("*" & ext)
+            If f.Name Like "###" & ext AndAlso repo.seek_mnemokey_by_id(f.Name.Substring(0, 3)) = "" Then f.Delete()
+        Next
         If toCopy.Count = 0 Then Exit Sub
 
         SYNC_BAR.Maximum = toCopy.Count

@@ -281,6 +281,8 @@ Public Class SLU_REPO_CONFIG
       meSLUREPO.by_id -= ntem.id
 
     Next
+    ' The sync drops the files already copied for them.
+    sync_repo()
 
   End Sub
 End Class

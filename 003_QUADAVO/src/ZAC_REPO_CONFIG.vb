@@ -285,5 +285,7 @@ Public Class ZAC_REPO_CONFIG
         For Each _PW As Strutture.WaveRepoInfo In pathQueue
             meZACREPO.by_id -= _PW.id
         Next
+        ' The sync drops the files already copied for them.
+        sync_repo()
     End Sub
 End Class

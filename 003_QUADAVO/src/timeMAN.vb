@@ -16,7 +16,10 @@ Public Class timeMAN
     End Sub
 
     Public Sub pollTIME()
-
+        ' The device answers with the same 8 bytes that setTIME sends.
+        If UsbManager.send_to_usb(USB_IO.USB_COMMAND_ID.ID_READ_TIME) = USB_LIB.USB_CTL.USB_RX_STATE.RX_OK Then
+            locDATA = extractTime(UsbManager.usb_rx_data, 0)
+        End If
     End Sub
 
     Public Sub tellOK()
