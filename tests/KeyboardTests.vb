@@ -171,6 +171,33 @@ Public Class KeyboardTests
     End Sub
 
     <Test, Timeout(60000)>
+    Public Sub TreeEditsReachThePanelAndItsDialog()
+        Dim k As kbd.tKBD = new_kbd(KbdType.KBD6, "2")
+        open_main()
+        ' the tree's editor renames and moves the keyboard
+        Dim tree As TreeView = Fld(main, "LIST_TREE")
+        tree.SelectedNode = tree_node(k)
+        Dim c As K6CFG_CTL = Child(Of K6CFG_CTL)(CType(Fld(main, "OBJ_CFG"), Panel))
+        CType(Fld(c, "KBD_NAME"), TextBox).Text = "Direzione"
+        CType(Fld(c, "KBD_BUS_ID"), ComboBox).SelectedItem = 30
+        Click(c, "KBD_OK_BUT")
+        Assert.AreEqual("Direzione", CType(Fld(pan(k), "NAME_FRONT_LAB"), Label).Text)
+        Assert.AreEqual("BUS " & ProjMan.get_kbd(k.uniqueID).busid, CType(Fld(pan(k), "BUS_FRONT_LAB"), Label).Text)
+
+        ' the panel's dialog starts from those edits, and its unchanged OK keeps them
+        Dim shown As String = Nothing
+        Ui.WhenShown(Of KBD6_CONFIG)(Sub(f) Later(f, Sub()
+                                                         Dim d As K6CFG_CTL = Child(Of K6CFG_CTL)(f)
+                                                         shown = CType(Fld(d, "KBD_NAME"), TextBox).Text
+                                                         Click(d, "KBD_OK_BUT")
+                                                     End Sub))
+        Raise(pan(k), "OnDoubleClick")
+        Assert.AreEqual("Direzione", shown)
+        Assert.AreEqual("Direzione", ProjMan.get_kbd(k.uniqueID).name)
+        Assert.AreEqual("30", ProjMan.get_kbd(k.uniqueID).id)
+    End Sub
+
+    <Test, Timeout(60000)>
     Public Sub KbddDialerKeyIsConfigured()
         Dim k As kbd.tKBD = new_kbd(KbdType.KBDD, "4")
         open_main()

@@ -189,6 +189,9 @@ Public Class UnitTests
         Dim s As sac.tSAC = ProjMan.get_ecu(0).slot(3)
         Assert.AreEqual("Ampli", s.name)
         Assert.AreEqual("1:2:2", s.slotZac)
+        ' the project tree shows the new cards
+        Dim node As TreeNode = CType(Fld(main, "LIST_TREE"), TreeView).Nodes.Find("ECU_0", True)(0)
+        Assert.AreEqual("Ampli", node.Nodes("Z3").Text)
 
         Answer(Of SAC_CONFIG)(Sub(f)
                                   Dim c As SACCFG_CTL = Child(Of SACCFG_CTL)(f)
@@ -231,6 +234,12 @@ Public Class UnitTests
         Dim m As miu.tMIU = ProjMan.get_ecu(0).slot(6)
         Assert.AreEqual("Interfaccia", m.name)
         Assert.IsTrue(m.out_2)
+
+        ' a cancelled new zone is neither kept nor drawn
+        Answer(Of ZAC_CONFIG)(Sub(f) Click(Child(Of ZACCFG_CTL)(f), "CANC_BUT"))
+        slot_menu(ep, 7, "slotZACA")
+        Assert.IsFalse(ProjMan.get_ecu(0).slot.ContainsKey(7))
+        Assert.IsFalse(ep.Controls.Find("SLOT_8", True)(0).Enabled)
 
         ' Only the last card goes; the MML's ZAC then no longer claims it.
         Ui.AnswerBoxes(DialogResult.OK)
@@ -315,9 +324,11 @@ Public Class UnitTests
     End Sub
 
     <Test, Timeout(60000)>
-    Public Sub MusicVolumeIsStoredForTheZone()
-        Dim e As ecu.tECU = ecu_with_zac(False)
-        Dim z As zac.tZAC = e.slot(2)
+    Public Sub MusicVolumeIsStoredForTheZoneAndKeptByItsEditor()
+        Dim s As slu.tSLU = ProjMan.slu
+        addZAC(2, s.slot, s.bus, False)
+        ProjMan.update_slu_proj(s)
+        Dim z As zac.tZAC = ProjMan.get_zac("1:1:2")
         z.music = True
         ProjMan.save_zac(z)
         open_main()
@@ -327,7 +338,12 @@ Public Class UnitTests
                                  Click(f, "OK_BUT")
                              End Sub)
         Click(main, "MUSIC_BUT")
-        Assert.AreEqual(-8, ProjMan.get_zac("1:2:2").music_vol)
+        Assert.AreEqual(-8, ProjMan.get_zac("1:1:2").music_vol)
+
+        ' the zone editor opened from the SLU panel's slot starts from that volume
+        Answer(Of ZAC_CONFIG)(Sub(f) Click(Child(Of ZACCFG_CTL)(f), "OK_BUT"))
+        Raise(pan("MainSLU").Controls.Find("SLOT_2", True)(0), "OnDoubleClick")
+        Assert.AreEqual(-8, ProjMan.get_zac("1:1:2").music_vol)
     End Sub
 
     <Test, Timeout(60000)>
@@ -348,6 +364,8 @@ Public Class UnitTests
         Assert.AreEqual(h \ 2, pan("ECU_2").Height, 1)
         Assert.AreEqual(240, pan("ECU_2").Left)
         Click(main, "ICONS_BUT")
+        ' back at full size the ECU stacks under the SLU again
+        Assert.AreEqual(pan("MainSLU").Bottom, pan("ECU_2").Top)
     End Sub
 
     <Test, Timeout(60000)>

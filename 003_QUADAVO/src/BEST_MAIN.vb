@@ -262,6 +262,11 @@ Public Class BEST_MAIN
         My.Settings.smallIcons = ICONS_BUT.Checked
         My.Settings.Save()
         create_panels()
+        ' Those positions stack the ECUs by the old panel height: ECU_n goes n-1 heights below the
+        ' SLU, as save_current_positions stores it, at the new size.
+        For Each pan As ECU_PAN In areaBAM.Controls.OfType(Of ECU_PAN)()
+            pan.Top = (CInt(pan.Name.Split("_"c)(1)) - 1) * pan.Height
+        Next
     End Sub
 
 End Class

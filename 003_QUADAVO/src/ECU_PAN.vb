@@ -195,6 +195,7 @@ Public Class ECU_PAN
             ' Child node names hold the slot number. The root node name starts with "ECU", so Val
             ' yields 0 for it.
             Dim i As Integer = Val(nodo_scel.Name)
+            ProjMan.restore_ecu_proj(mEECU)
 
             If TypeOf mEECU.slot(i) Is zac.tZAC Then
 
@@ -286,6 +287,8 @@ Public Class ECU_PAN
 
         Dim pan_source As Panel = CType(sender, Panel)
         Dim i As Integer = CInt(pan_source.Name.Split("_")(1))
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_ecu_proj(mEECU)
 
         If mEECU.slot.ContainsKey(i) Then
 
@@ -326,6 +329,7 @@ Public Class ECU_PAN
             ProjMan.restore_ecu_proj(mEECU)
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Sub edit_mml(slotINT As Integer)
@@ -343,12 +347,14 @@ Public Class ECU_PAN
             If aggiungi_mml Then
                 mEECU.slot.Remove(slotINT)
                 ProjMan.update_ecu_proj(mEECU)
+                updatePAN()
 
             Else
                 ProjMan.restore_ecu_proj(mEECU)
             End If
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Function sacCONFIG(ByVal slotINT) As System.Windows.Forms.DialogResult
@@ -587,12 +593,15 @@ Public Class ECU_PAN
             If aggiungi_zac Then
                 mEECU.slot.Remove(slotINT)
                 ProjMan.update_ecu_proj(mEECU)
+                ' zacCONFIG drew the panel with the new ZAC still in its slot.
+                updatePAN()
 
             Else
                 ProjMan.restore_ecu_proj(mEECU)
             End If
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Sub edit_miu(slotINT As Integer)
@@ -608,6 +617,7 @@ Public Class ECU_PAN
             ProjMan.restore_ecu_proj(mEECU)
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Function miuCONFIG(ByVal slotINT) As System.Windows.Forms.DialogResult
@@ -839,6 +849,7 @@ Public Class ECU_PAN
                     mEECU.slot.Add(slotINT - 1, prevZAC)
                 End If
                 ProjMan.update_ecu_proj(mEECU)
+                Globals.ObjManager.populate_tree()
 
                 Globals.ObjManager.update_save_button()
 

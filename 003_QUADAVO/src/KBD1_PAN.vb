@@ -18,6 +18,8 @@ Public Class KBD1_PAN
     End Sub
 
     Public Function setCONFIG() As DialogResult
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_kbd_proj(meKBD)
         myCFGKBD = New KBD1_CONFIG(meKBD)
         myCFGKBD.ShowDialog()
         setCONFIG = myCFGKBD.DialogResult
@@ -32,7 +34,9 @@ Public Class KBD1_PAN
         Call update_panel()
     End Function
 
-    Public Sub update_panel()
+    Public Sub update_panel(Optional ByVal fromProject As Boolean = False)
+        ' After an edit in the tree the panel takes the project's copy.
+        If fromProject Then ProjMan.restore_kbd_proj(meKBD)
         BUS_FRONT_LAB.Text = "BUS " & meKBD.busid
         NAME_FRONT_LAB.Text = meKBD.name
     End Sub

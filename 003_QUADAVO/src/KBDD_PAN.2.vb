@@ -14,6 +14,8 @@ Public Class KBDD_PAN
     End Sub
 
     Public Function setCONFIG() As DialogResult
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_kbd_proj(meKBD)
         myCFGKBD = New KBDD_CONFIG(meKBD)
         myCFGKBD.ShowDialog()
         Dim rit As DialogResult
@@ -34,7 +36,9 @@ Public Class KBDD_PAN
         Return rit
     End Function
 
-    Public Sub update_panel()
+    Public Sub update_panel(Optional ByVal fromProject As Boolean = False)
+        ' After an edit in the tree the panel takes the project's copy.
+        If fromProject Then ProjMan.restore_kbd_proj(meKBD)
 
         BUS_FRONT_LAB.Text = "BUS " & meKBD.busid
         NAME_FRONT_LAB.Text = meKBD.name

@@ -22,6 +22,8 @@ Public Class KBDVFF_PAN
 
     End Sub
     Public Function setCONFIG() As System.Windows.Forms.DialogResult
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_kbd_proj(meKBD)
         myCFGKBD = New KBD1_CONFIG(meKBD)
         myCFGKBD.ShowDialog()
         Dim result As DialogResult
@@ -43,7 +45,9 @@ Public Class KBDVFF_PAN
 
     End Function
 #Region "gestione positions"
-    Public Sub update_panel()
+    Public Sub update_panel(Optional ByVal fromProject As Boolean = False)
+        ' After an edit in the tree the panel takes the project's copy.
+        If fromProject Then ProjMan.restore_kbd_proj(meKBD)
         BUS_FRONT_LAB.Text = "BUS " & meKBD.busid
         NAME_FRONT_LAB.Text = meKBD.name
     End Sub

@@ -533,7 +533,7 @@ Partial Class SLUCFG_CTL
         Me.GRP_AUDIO.Controls.Add(Me.EQ_AUX_BUT)
         Me.GRP_AUDIO.Controls.Add(Me.EN_AUX2)
         Me.GRP_AUDIO.Controls.Add(Me.EQ_AUX2_BUT)
-        Me.GRP_AUDIO.Location = New System.Drawing.Point(345, 442)
+        Me.GRP_AUDIO.Location = New System.Drawing.Point(400, 442)
         Me.GRP_AUDIO.Margin = New System.Windows.Forms.Padding(4)
         Me.GRP_AUDIO.Name = "GRP_AUDIO"
         Me.GRP_AUDIO.Padding = New System.Windows.Forms.Padding(4)

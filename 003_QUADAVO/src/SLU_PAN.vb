@@ -225,6 +225,8 @@ Public Class SLU_PAN
     ''' Opens the editor that fits the card in the slot; an empty slot opens nothing.
     ''' </summary>
     Private Sub edit_slot(i As Integer)
+        ' The tree's editors store into the project: start from the project's copy.
+        ProjMan.restore_slu_proj(meSLU)
 
         If TypeOf meSLU.slot(i) Is zac.tZAC Then
 
@@ -248,6 +250,7 @@ Public Class SLU_PAN
         Else
             ProjMan.restore_slu_proj(meSLU)
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Sub edit_mml(slotINT As Integer)
@@ -265,11 +268,13 @@ Public Class SLU_PAN
             If aggiungi_mml Then
                 meSLU.slot.Remove(slotINT)
                 ProjMan.update_slu_proj(meSLU)
+                updatePAN()
             Else
                 ProjMan.restore_slu_proj(meSLU)
             End If
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Function sacCONFIG(ByVal slotINT) As System.Windows.Forms.DialogResult
@@ -489,11 +494,14 @@ Public Class SLU_PAN
             If aggiungi_zac Then
                 meSLU.slot.Remove(slotINT)
                 ProjMan.update_slu_proj(meSLU)
+                ' zacCONFIG drew the panel with the new ZAC still in its slot.
+                updatePAN()
             Else
                 ProjMan.restore_slu_proj(meSLU)
             End If
 
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Sub edit_miu(slotINT As Integer)
@@ -505,6 +513,7 @@ Public Class SLU_PAN
         Else
             ProjMan.restore_slu_proj(meSLU)
         End If
+        Globals.ObjManager.populate_tree()
 
     End Sub
     Public Function miuCONFIG(ByVal slotINT) As System.Windows.Forms.DialogResult
@@ -681,6 +690,7 @@ Public Class SLU_PAN
 
                 ' The project keeps its own copy of the SLU, so the delete is written to it here.
                 ProjMan.update_slu_proj(meSLU)
+                Globals.ObjManager.populate_tree()
                 Globals.ObjManager.update_save_button()
 
             End If

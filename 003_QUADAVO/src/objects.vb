@@ -232,6 +232,9 @@ Public Class objects
         Else
             Funzioni.ProjMan.restore_kbd_proj(meKBD)
         End If
+        ' The keyboard's panel shows its name and address from the project again.
+        Dim pan As Object = Area.Controls("K" & CStr(meKBD.uniqueID))
+        If pan IsNot Nothing Then pan.update_panel(True)
         populate_tree()
         LisTree.SelectedNode = LisTree.Nodes("RADIX_NODE")
     End Sub
