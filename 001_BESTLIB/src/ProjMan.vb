@@ -649,16 +649,11 @@ Partial Public Module Funzioni
         End Sub
 
         ''' <summary>
-        ''' Toglie il messaggio dal repository del progetto e il suo file da repoSLUInfo.
+        ''' Toglie il messaggio dal repository del progetto; il suo file in repoSLUInfo lo toglie la
+        ''' sincronizzazione (REPO_SYNC) che gli editor fanno subito dopo.
         ''' </summary>
         Public Shared Sub remove_repo_entry(ByVal t As RepoType, ByVal mnemokey As String)
-            Dim r As tREPO = mySD.get_repo(t)
-            Dim id As String = r.seek_id_by_mnemokey(mnemokey)
-            r.remove_by_name(mnemokey)
-            If id <> "" Then
-                Dim f As String = Path.Combine(repoSLUInfo.FullName, id & If(t = RepoType.ZAC_REPO, ".zac", ".slu"))
-                If File.Exists(f) Then File.Delete(f)
-            End If
+            mySD.get_repo(t).remove_by_name(mnemokey)
         End Sub
 
         ''' <summary>
