@@ -452,6 +452,9 @@ Public Class KeyboardTests
                                                  End Sub))
         Click(main, "UNI_BUT")
 
+        ' the dialog gives the main window back, and the save button takes the change
+        Assert.IsTrue(main.Enabled)
+        Assert.IsTrue(CType(Fld(main, "SAVE_BUT"), ToolStripItem).Enabled)
         Assert.AreEqual({"1234", "5678"}, shown)
         Assert.AreEqual({GetMess(347)}, Ui.boxes.ToArray)
         Assert.AreEqual("1234", ProjMan.pwd_2)

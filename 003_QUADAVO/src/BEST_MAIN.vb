@@ -244,7 +244,7 @@ Public Class BEST_MAIN
     End Sub
 
     Private Sub UNI_BUT_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UNI_BUT.Click
-        ' UNI_CFG's OK stores the passwords and disposes the form without a DialogResult.
+        ' UNI_CFG's OK stores the passwords, then closes and disposes the form (DialogResult stays Cancel).
         Dim old() As String = {ProjMan.pwd_2, ProjMan.pwd_3}
         Dim tmpform As New UNI_CFG
         tmpform.ShowDialog()

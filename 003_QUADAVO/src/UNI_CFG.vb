@@ -75,6 +75,7 @@ Public Class UNI_CFG
         ProjMan.pwd_2 = PWD_2.Text
         ProjMan.pwd_3 = PWD_3.Text
 
+        Me.Close()
         Dispose()
 
     End Sub
