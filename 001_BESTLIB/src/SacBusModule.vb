@@ -40,6 +40,9 @@ Public Module sac
             Me.fakeBus = N.Name.Replace("_", ":").Substring(3)
             ' CStr writes "True" or "False"; only the exact text "True" reads back as set.
             Me.autovol = CBool(N.Item("AutoVol").InnerText = "True")
+            If N.Item("HwID") IsNot Nothing Then
+                Me.id = N.Item("HwID").InnerText
+            End If
         End Sub
 #End Region
     End Structure
