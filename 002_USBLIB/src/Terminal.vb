@@ -46,6 +46,8 @@ Module Terminal
         Dim recvSize As UInt32
         If HIDDLLInterface.hidRead(pHandle, BufferIn(0)) Then
             recvSize = BufferIn(1) * 256 + BufferIn(2)
+        Else
+            Return Nothing
         End If
         ' This returns the shared BufferIn itself, so the next read overwrites earlier results.
         Return BufferIn

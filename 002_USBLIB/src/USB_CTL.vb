@@ -99,6 +99,10 @@ Public Class USB_CTL
         ReDim dataOnly(61)
 
         Dim rawData() As Byte = USB_Lib.Terminal.Recv(pHandle)
+        If rawData Is Nothing Then
+            rxSTAT = USB_RX_STATE.RX_ERR
+            Return
+        End If
         ' Byte 0 of the raw report is skipped, so Recv must return at least 65 bytes or Array.Copy
         ' throws.
         Array.Copy(CType(rawData, Array), 1, CType(data, Array), 0, 64)
