@@ -130,9 +130,10 @@ Public Class Compiler
             RaiseEvent Increase(GetMess(33), k)
 
             saveHEXSRC()
+            saveHEXDAB()
 
-            ' Reads back the .bin files written above, so it must follow saveHEXPEX, saveHEXADDR
-            ' and saveHEXSRC.
+            ' Reads back the .bin files written above, so it must follow saveHEXPEX, saveHEXADDR,
+            ' saveHEXSRC and saveHEXDAB.
             UpdateListaBinari()
 
             k += 1
