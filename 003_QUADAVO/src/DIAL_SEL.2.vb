@@ -91,6 +91,7 @@ Public Class DIAL_SEL
             End If
             Funzioni.ProjMan.dab_entry = dlg.getResult
         End If
+        dlg.Dispose()
 
         populate_list()
     End Sub
