@@ -109,6 +109,8 @@ Public Class DIAL_SEL
             Funzioni.ProjMan.dab_entry = config.getResult
         End If
 
+        config.Dispose()
+
         populate_list()
     End Sub
 
