@@ -268,6 +268,7 @@ Public Class ECUCFG_CTL
             ' it was.
             If zacUNIT.amp_ctrl <> config.returnZac.amp_ctrl And config.returnZac.amp_ctrl Then
                 meECU.hasBCK = config.returnZac.amp_ctrl
+                EN_SPARE.Checked = meECU.hasBCK
             End If
 
             Dim sacOBJ As BEST_LIB.sac.tSAC = config.returnSac
