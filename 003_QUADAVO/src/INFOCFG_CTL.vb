@@ -139,6 +139,12 @@ Public Class INFOCFG_CTL
             strNome = strNome.Replace(ch1, "_")
         Next
 
+        If strNome <> PROJNAME.Text Then
+            Dim pos As Integer = PROJNAME.SelectionStart
+            PROJNAME.Text = strNome
+            PROJNAME.SelectionStart = pos
+        End If
+
 
     End Sub
 
