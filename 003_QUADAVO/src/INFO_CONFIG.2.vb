@@ -143,6 +143,12 @@ Public Class INFO_CONFIG
             tmp = tmp.Replace(itm, "_")
         Next
 
+        If tmp <> PROJNAME.Text Then
+            Dim pos As Integer = PROJNAME.SelectionStart
+            PROJNAME.Text = tmp
+            PROJNAME.SelectionStart = pos
+        End If
+
     End Sub
 
     ''' <summary>
