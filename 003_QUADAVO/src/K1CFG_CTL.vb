@@ -335,6 +335,8 @@ Public Class K1CFG_CTL
         meKBD.set_key(ki, newKEY)
         MsgBox(GetMess(140), MsgBoxStyle.Information)  'Add commands now
         edit_key(ki)
+        EnableEqualizer()
+        populate_tree()
     End Sub
 
     Private Sub kmnuDelAll_Click(sender As System.Object, e As System.EventArgs) Handles kmnuDelAll.Click
@@ -346,6 +348,7 @@ Public Class K1CFG_CTL
         'modificato
         ObjManager.update_save_button()
         'aggiorna il tree dei comandi
+        EnableEqualizer()
         populate_tree()
         update_buttons()
     End Sub
