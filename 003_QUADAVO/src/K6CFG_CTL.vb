@@ -558,7 +558,7 @@ Public Class K6CFG_CTL
         ' index comes from the 0-based owner tag ("KEY2" gives 2).
         meKBD.set_key(dest, meKBD.keys(IDX))
 
-        ProjMan.update_key_proj(meKBD.keys(IDX), IDX, meKBD.uniqueID)
+        ProjMan.update_key_proj(meKBD.keys(dest), dest, meKBD.uniqueID)
         ObjManager.update_save_button()
 
         populate_tree()
@@ -629,6 +629,7 @@ Public Class K6CFG_CTL
         Dim k As tKey = meKBD.keys(ard)
 
         k.DeleteKey()
+        meKBD.set_key(ard, k)
 
         ProjMan.update_key_proj(k, ard, meKBD.uniqueID)
 
