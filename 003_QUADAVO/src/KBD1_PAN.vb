@@ -98,11 +98,12 @@ Public Class KBD1_PAN
                 key.type = KeyType.COMMAND Then
                 MessageBox.Show(BEST_LIB.Funzioni.GetMess(384), GetMess(385), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
-            Else
-                Call ProjMan.remove_ex_pack_miu_config(key.exPACK, mius)
             End If
         Next
         If MsgBox(BEST_LIB.Funzioni.GetMess(103), MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            For cntkey = 0 To meKBD.keys.Count - 1
+                Call ProjMan.remove_ex_pack_miu_config(meKBD.keys.Item(cntkey).exPACK, mius)
+            Next
             Call Funzioni.ProjMan.kbd_from_project.remove(meKBD)
             Call Globals.ObjManager.remove_kbd_pan(meKBD)
             Call Globals.ObjManager.update_save_button()
