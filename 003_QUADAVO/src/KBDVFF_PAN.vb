@@ -93,8 +93,8 @@ Public Class KBDVFF_PAN
     End Sub
 
     Private Sub EliminaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminaToolStripMenuItem.Click
-        ProjMan.remove_ex_pack_miu_config(meKBD.keys(0).exPACK, mius)
         If MsgBox(GetMess(103), MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
+            ProjMan.remove_ex_pack_miu_config(meKBD.keys(0).exPACK, mius)
             ProjMan.kbd_from_project = Me.meKBD
             ObjManager.remove_kbd_pan(meKBD)
             ObjManager.update_save_button()
