@@ -137,6 +137,7 @@ Partial Class MANUAL_MSG_CONFIG
         Me.CANC_BUT.Name = "CANC_BUT"
         Me.CANC_BUT.Size = New System.Drawing.Size(113, 30)
         Me.CANC_BUT.TabIndex = 28
+        Me.CANC_BUT.Text = "Cancel"
         Me.CANC_BUT.UseVisualStyleBackColor = True
         '
         'EN_MMSG_Z1
