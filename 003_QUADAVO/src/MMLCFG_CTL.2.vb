@@ -34,7 +34,7 @@ Public Class MMLCFG_CTL
         MML_BUS.Text = meMML.fakeBus
         MML_NAME.Text = meMML.name
         'Assegna identificativo MML
-        meMML.slotZac = meMML.fakeBus.Remove(meMML.fakeBus.Length - 1, 1) & (CInt(meMML.fakeBus.Split(":"c)(2)) - 1).ToString
+        meMML.slotZac = meMML.fakeBus.Remove(meMML.fakeBus.LastIndexOf(":"c) + 1) & (CInt(meMML.fakeBus.Split(":"c)(2)) - 1).ToString
         'Visualizza Master del MML
         MML_ZAC_LAB.Text = Funzioni.labelMML & " master: " & meMML.slotZac
 
