@@ -37,10 +37,10 @@ Public Class MMLCFG_CTL
         meZAC = configZAC
         Me.MML_BUS.Text = meMML.fakeBus
         Me.MML_NAME.Text = meMML.name
-        ' Drops the last character of fakeBus and appends the third colon-separated field minus
+        ' Drops the trailing third field of fakeBus and appends the third colon-separated field minus
         ' one, e.g. "1:2:5" gives "1:2:4". fakeBus needs at least three fields and a numeric third
         ' one, or this throws.
-        meMML.slotZac = meMML.fakeBus.Remove(meMML.fakeBus.Length - 1, 1) + _
+        meMML.slotZac = meMML.fakeBus.Remove(meMML.fakeBus.Length - meMML.fakeBus.Split(":"c)(2).Length) + _
                        (CInt(meMML.fakeBus.Split(":"c)(2)) - 1).ToString
         'inizializzazione variabili link ZAC-MML
         Me.MML_ZAC_LAB.Text = Funzioni.labelMML & " master: " & meMML.slotZac
