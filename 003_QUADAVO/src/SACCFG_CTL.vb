@@ -51,8 +51,8 @@ Public Class SACCFG_CTL
         SAC_BUS.Text = meSAC.fakeBus
         SAC_NAME.Text = meSAC.name
         ' Needs fakeBus to have at least three colon-separated fields, the third numeric. Drops
-        ' the last character and appends the third field minus one, so "1:2:5" gives "1:2:4".
-        meSAC.slotZac = meSAC.fakeBus.Remove(meSAC.fakeBus.Length - 1, 1) + (CInt(meSAC.fakeBus.Split(CChar(":"))(2)) - 1).ToString
+        ' the trailing third field and appends it minus one, so "1:2:5" gives "1:2:4".
+        meSAC.slotZac = meSAC.fakeBus.Remove(meSAC.fakeBus.Length - meSAC.fakeBus.Split(CChar(":"))(2).Length) + (CInt(meSAC.fakeBus.Split(CChar(":"))(2)) - 1).ToString
         SAC_ZAC_LAB.Text = BEST_LIB.Funzioni.labelZAC & " master: " & meSAC.slotZac
 
 
