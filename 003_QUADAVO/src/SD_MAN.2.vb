@@ -63,6 +63,8 @@ Public Class SD_MAN
                     Me.Cursor = Cursors.Default
                     MsgBox(String.Format(GetMess(278), FormatBytes(size)), MsgBoxStyle.Critical)
                 End If
+            Else
+                Me.Cursor = Cursors.Default
             End If
 
         End If
