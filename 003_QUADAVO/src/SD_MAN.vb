@@ -80,6 +80,8 @@ Public Class SD_MAN
 
                 End If
 
+            Else
+                Me.Cursor = Cursors.Default
             End If
         End If
     End Sub
