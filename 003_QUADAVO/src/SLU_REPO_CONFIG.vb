@@ -141,8 +141,10 @@ Public Class SLU_REPO_CONFIG
 
     strFileName = objFolder.GetDetailsOf(objFolderItem, 27)
     ' The shell detail string is parsed as a TimeSpan, e.g. "00:00:12" gives 12 seconds. An empty
-    ' or unparsable detail throws here, after the id was reserved.
-    Dim lenSECOND = TimeSpan.Parse(strFileName).TotalSeconds
+    ' or unparsable detail gives length 0.
+    Dim lenSPAN As TimeSpan
+    If Not TimeSpan.TryParse(strFileName, lenSPAN) Then lenSPAN = TimeSpan.Zero
+    Dim lenSECOND = lenSPAN.TotalSeconds
     meSLUREPO.add(my_mnekey, meID, lenSECOND)
 
     Dim fileEntry As New Strutture.WaveRepoInfo
@@ -239,6 +241,10 @@ Public Class SLU_REPO_CONFIG
           ' On a key clash the current millisecond is appended, e.g. "alarm" becomes "alarm345".
           If Not String.IsNullOrEmpty(meSLUREPO.seek_id_by_mnemokey(mneKEY)) Then mneKEY = mneKEY & Now.Millisecond.ToString
           Dim newID = meSLUREPO.valid_id
+          If newID < 0 Then
+            MsgBox(Funzioni.GetMess(117), MsgBoxStyle.Critical)
+            Exit For
+          End If
           ' Imported entries get length 0.
           meSLUREPO.add(mneKEY, newID, 0)
           Dim newIDN = newID.ToString.PadLeft(3, "0") & ".slu"
