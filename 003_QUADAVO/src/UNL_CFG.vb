@@ -13,6 +13,7 @@ Public Class UNL_CFG
         EN_MSG_ZAC.Checked = ProjMan.get_swkey_status("ZAC_MSG")
         EN_REC_MSG.Checked = ProjMan.get_swkey_status("REC_KBD")
         EN_VIRTUAL_KBD.Checked = ProjMan.get_swkey_status("VIRTUAL_KBD")
+        alertFlag = False
 
         ' Below level 2 the boxes show fixed codes instead of the localized texts.
         If myLev < 2 Then   'renames option 
