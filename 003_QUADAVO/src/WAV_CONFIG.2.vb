@@ -94,7 +94,7 @@ Public Class WAV_CONFIG
       OK_BUT.Enabled = WAV_LIST.SelectedIndex >= 0
 
       selaudioLen = 0
-      If WAV_LIST.SelectedIndex > 0 Then
+      If WAV_LIST.SelectedIndex >= 0 Then
          'get info
          Dim accChgInfo As Object = meRepo.FileTABLE2(WAV_LIST.Items(WAV_LIST.SelectedIndex))
          selaudioLen = Integer.Parse(CStr(accChgInfo))
@@ -158,7 +158,7 @@ Public Class WAV_CONFIG
       ElseIf res = Windows.Forms.DialogResult.Retry Then
 
          theRepo = myEdRepo.returnREPO
-         ProjMan.update_repo(theRepo, RepoType.SLUCFG)
+         ProjMan.update_repo(theRepo, repo_type)
          ProjMan.save_project(projectFILE.FullName)
          myEdRepo.Dispose()
 
