@@ -147,10 +147,12 @@ Public Class WAV_CONFIG
         ElseIf fEDITSLU.DialogResult = Windows.Forms.DialogResult.Retry Then
             outREPO = fEDITSLU.returnREPO
 
-            ProjMan.update_repo(outREPO, BEST_H.RepoType.CUSTOM_REPO)
+            ProjMan.update_repo(outREPO, repo_type)
 
             ProjMan.save_project(Funzioni.projectFILE.FullName)
 
+            fEDITSLU.Dispose()
+        Else
             fEDITSLU.Dispose()
         End If
 
