@@ -126,7 +126,9 @@ Public Class ZAC_REPO_CONFIG
                 Dim outcome_wavFINFO_TMP As IO.FileInfo = New IO.FileInfo(outcomename)
                 ' The limit is 1,000,000 bytes. At 32000 Hz, mono, 8 bits per sample the audio is
                 ' 32000 bytes a second, so this is about 31 s, hence the "> 30sec" text.
-                If outcome_wavFINFO_TMP.Length > 1000000 Then
+                If Not outcome_wavFINFO_TMP.Exists Then
+                    MsgBox(BEST_LIB.Funzioni.GetMess(279), MsgBoxStyle.Critical)
+                ElseIf outcome_wavFINFO_TMP.Length > 1000000 Then
                     MsgBox(BEST_LIB.Funzioni.GetMess(279) & "   > 30sec", MsgBoxStyle.Critical)
                 Else
                     outcome_wavpar.get_wave_params(outcome_wavFINFO_TMP)
