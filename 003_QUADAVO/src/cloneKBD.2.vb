@@ -57,9 +57,11 @@ Partial Public Class cloneKBD
                 KBD_BUS_ID.Items.Add(add_kbd)
             End If
         Next
-        ' This throws when no free address was added, because index 0 does not exist in an empty
-        ' list.
-        KBD_BUS_ID.SelectedIndex = 0
+        ' The first address is selected only when at least one free address was added, because
+        ' index 0 does not exist in an empty list.
+        If KBD_BUS_ID.Items.Count > 0 Then
+            KBD_BUS_ID.SelectedIndex = 0
+        End If
     End Sub
     Private Sub KBD_BUS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles KBD_BUS_0.CheckedChanged
         Dim bus As String
