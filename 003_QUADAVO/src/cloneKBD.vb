@@ -82,7 +82,9 @@ Partial Public Class cloneKBD
                 Me.KBD_BUS_ID.Items.Add(x)
             End If
         Next
-        KBD_BUS_ID.SelectedIndex = 0
+        If KBD_BUS_ID.Items.Count > 0 Then
+            KBD_BUS_ID.SelectedIndex = 0
+        End If
     End Sub
 
     Private Sub KBD_BUS_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles KBD_BUS_0.CheckedChanged
@@ -98,6 +100,10 @@ Partial Public Class cloneKBD
     ''' is still the selected keyboard's and is copied here, so the two keyboards don't share keys.
     ''' </summary>
     Private Sub clone(ByVal sender As Object, ByVal e As System.EventArgs)
+        If KBD_BUS_ID.SelectedItem Is Nothing Then
+            MsgBox(Funzioni.GetMess(117), MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         meKBD.keys = New List(Of kbd.tKey)(meKBD.keys)
         meKBD.name = KBD_NAME.Text
         If KBD_BUS_0.Checked Then meKBD.bus = "0"
