@@ -956,6 +956,7 @@ Module compilerLIB
             ' fresh buffer stays zero.
             sluSTR.Position = 4
             sluSTR.Read(flBytes, 0, 4)
+            sluSTR.Close()
 
             accumulator = accumulator + BitConverter.ToUInt32(flBytes, 0)
 
@@ -1032,6 +1033,8 @@ Module compilerLIB
 
         Next
 
+        myStream.Close()
+
         ' Only the low 2 bytes of the sum are kept. For example, a sum of &H1234A gives 4A 23 on a
         ' little-endian machine.
         System.Buffer.BlockCopy(BitConverter.GetBytes(retval.value), 0, retval.bytes, 0, 2)
@@ -1065,6 +1068,8 @@ Module compilerLIB
             retval.value = retval.value + myStream.ReadByte
 
         Next
+
+        myStream.Close()
 
         System.Buffer.BlockCopy(BitConverter.GetBytes(retval.value), 0, retval.bytes, 0, 2)
 
