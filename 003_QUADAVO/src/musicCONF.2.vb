@@ -121,6 +121,7 @@ Public Class musicCONF
 
         If MUTE_MUSIC.Checked Then
             MUSIC_NUM.Value = -72
+            If ZACLIST.SelectedIndices.Count > 0 Then zacs(ZACLIST.SelectedIndices.Item(0)) = -72
             MUSIC_VOL.Enabled = False
             MUSIC_NUM.Enabled = False
             MUTE_LAB.Visible = True
