@@ -261,7 +261,7 @@ Public Class objects
                 ' throws.
                 ecuPOS.Insert(ecuIDX, {Control.Location.X, ecuPOSY})
 
-            ElseIf (TypeOf Control Is KBD1_PAN Or TypeOf Control Is KBD6_PAN Or TypeOf Control Is KBDD_PAN Or TypeOf Control Is KBDVFF_PAN) Then
+            ElseIf (TypeOf Control Is KBD1_PAN Or TypeOf Control Is KBD6_PAN Or TypeOf Control Is KBDD_PAN Or TypeOf Control Is KBDVFF_PAN Or TypeOf Control Is KBDVVFP_PAN) Then
                 Dim tmpKBD_CFG As tKBD
 
                 tmpKBD_CFG = ProjMan.get_kbd(CLng(Control.Name.TrimStart("K")))
@@ -745,6 +745,7 @@ Public Class objects
         If (System.IO.File.Exists(_path)) Then
             infoF = New System.IO.FileInfo(_path)
             fs = infoF.OpenRead
+            Try
             size = fs.Length
 
             If (size > 0) Then
@@ -774,6 +775,9 @@ Public Class objects
                     file_pe.Add(arrBYT)
                 Next
             End If
+            Finally
+                fs.Close()
+            End Try
 
         End If
 
@@ -811,6 +815,7 @@ Public Class objects
         If (System.IO.File.Exists(_path)) Then
             infoF = New System.IO.FileInfo(_path)
             fs = infoF.OpenRead
+            Try
             size = fs.Length
 
             If (size > 0) Then
@@ -840,6 +845,9 @@ Public Class objects
                     file_addr.Add(arrBYT)
                 Next
             End If
+            Finally
+                fs.Close()
+            End Try
 
         End If
 
@@ -871,6 +879,7 @@ Public Class objects
         If (System.IO.File.Exists(_path)) Then
             infoF = New System.IO.FileInfo(_path)
             fs = infoF.OpenRead
+            Try
             size = fs.Length
 
             If (size > 0) Then
@@ -899,6 +908,9 @@ Public Class objects
                     file_src.Add(arrBYT)
                 Next
             End If
+            Finally
+                fs.Close()
+            End Try
 
         End If
 
@@ -930,6 +942,7 @@ Public Class objects
         If (System.IO.File.Exists(_path)) Then
             infoF = New System.IO.FileInfo(_path)
             fs = infoF.OpenRead
+            Try
             size = fs.Length
 
             If (size > 0) Then
@@ -958,6 +971,9 @@ Public Class objects
                     file_dab.Add(arrBYT)
                 Next
             End If
+            Finally
+                fs.Close()
+            End Try
 
         End If
 
