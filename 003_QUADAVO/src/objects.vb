@@ -302,6 +302,9 @@ Public Class objects
         If Not selNode Is Nothing Then
             ' Any node that matches no branch, such as the keypad bus headers, leaves the editor
             ' panel empty.
+            Do While ObjectCtl.Controls.Count > 0
+                ObjectCtl.Controls(0).Dispose()
+            Loop
             ObjectCtl.Controls.Clear()
             If selNode.Name = "SLU" Then
                 Dim sluCFG As New SLUCFG_CTL(Funzioni.ProjMan.slu)
@@ -623,6 +626,7 @@ Public Class objects
             Dim fInfo As IO.FileInfo = New IO.FileInfo(_path)
             Dim strFile As IO.FileStream
             strFile = fInfo.OpenRead()
+            Try
             Dim lunghezza As Long
             lunghezza = strFile.Length
             If lunghezza > 0 Then
@@ -643,6 +647,9 @@ Public Class objects
                     file_pe.Add(byteframe)
                 Next i
             End If
+            Finally
+                strFile.Close()
+            End Try
         End If
 
     End Sub
@@ -660,6 +667,7 @@ Public Class objects
             Dim fInfo As IO.FileInfo = New IO.FileInfo(_path)
             Dim strFile As IO.FileStream
             strFile = fInfo.OpenRead()
+            Try
             Dim lunghezza As Long
             lunghezza = strFile.Length
             If lunghezza > 0 Then
@@ -680,6 +688,9 @@ Public Class objects
                     file_addr.Add(byteframe)
                 Next i
             End If
+            Finally
+                strFile.Close()
+            End Try
         End If
     End Sub
     Public Function get_file_addr() As List(Of Byte())
@@ -696,6 +707,7 @@ Public Class objects
             Dim fInfo As IO.FileInfo = New IO.FileInfo(_path)
             Dim strFile As IO.FileStream
             strFile = fInfo.OpenRead()
+            Try
             Dim lunghezza As Long
             lunghezza = strFile.Length
             If lunghezza > 0 Then
@@ -716,6 +728,9 @@ Public Class objects
                     file_src.Add(byteframe)
                 Next i
             End If
+            Finally
+                strFile.Close()
+            End Try
         End If
     End Sub
     Public Function get_file_src() As List(Of Byte())
@@ -732,6 +747,7 @@ Public Class objects
             Dim fInfo As IO.FileInfo = New IO.FileInfo(_path)
             Dim strFile As IO.FileStream
             strFile = fInfo.OpenRead()
+            Try
             Dim lunghezza As Long
             lunghezza = strFile.Length
             If lunghezza > 0 Then
@@ -752,6 +768,9 @@ Public Class objects
                     file_dab.Add(byteframe)
                 Next i
             End If
+            Finally
+                strFile.Close()
+            End Try
         End If
     End Sub
     Public Function get_file_dab() As List(Of Byte())
