@@ -27,7 +27,7 @@ Public Class timeMAN
     End Sub
 
     Public Sub AlertData()
-        If MsgBox(GetMess(128), vbYesNo + vbCritical + vbQuestion) = vbYes Then
+        If MsgBox(GetMess(128), vbYesNo + vbQuestion) = vbYes Then
 
             setTIME()
         End If
@@ -36,14 +36,15 @@ Public Class timeMAN
     Public Sub setTIME()
         ' Eight bytes, indices 0 to 7; DayOfWeek gives 0 for Sunday through 6 for Saturday.
         Dim arr(7) As Byte
-        arr(0) = Now.Second
-        arr(1) = Now.Minute
-        arr(2) = Now.Hour
-        arr(3) = Now.DayOfWeek
-        arr(4) = Now.Day
-        arr(5) = Now.Month
+        Dim curTIME As Date = Now
+        arr(0) = curTIME.Second
+        arr(1) = curTIME.Minute
+        arr(2) = curTIME.Hour
+        arr(3) = curTIME.DayOfWeek
+        arr(4) = curTIME.Day
+        arr(5) = curTIME.Month
         ' The year fills the last two bytes, in the order convNUM returns them.
-        Array.Copy(convNUM(Now.Year), 0, arr, 6, 2)
+        Array.Copy(convNUM(curTIME.Year), 0, arr, 6, 2)
         UsbManager.send_to_usb(33, arr)
     End Sub
 
