@@ -39,8 +39,11 @@ Public Class ZAC_REPO_CONFIG
     End Sub
     Public Sub sync_repo()
         Dim svc As New REPO_SYNC(meZACREPO.type, pathQueue)
-        svc.sync()
-        svc.Dispose()
+        Try
+            svc.sync()
+        Finally
+            svc.Dispose()
+        End Try
     End Sub
     Private Sub OTH_PROJ_IMP_Click(sender As System.Object, e As System.EventArgs)
         Dim d As New OpenFileDialog
@@ -67,6 +70,10 @@ Public Class ZAC_REPO_CONFIG
                 End If
                 ' Each imported message gets a new id here, and its file is written under that id.
                 Dim id As Integer = meZACREPO.valid_id
+                If id < 0 Then
+                    MsgBox(BEST_LIB.Funzioni.GetMess(117), MsgBoxStyle.Critical)
+                    Exit For
+                End If
                 meZACREPO.add(mn, id, 0)
                 Dim dest_fn = id.ToString.PadLeft(3, "0"c) & ".zac"
                 Dim dest_SLU_PATH As String = System.IO.Path.Combine(BEST_LIB.Funzioni.repoSLUInfo.FullName, dest_fn)
@@ -82,8 +89,11 @@ Public Class ZAC_REPO_CONFIG
         sync_repo()
         ' File.Create truncates any existing msg_zac.conf, so the export replaces the whole list.
         Dim mf As System.IO.Stream = System.IO.File.Create(BEST_LIB.Funzioni.repoSLUInfo.FullName & "\msg_zac.conf")
-        meZACREPO.export_xml(mf)
-        mf.Close()
+        Try
+            meZACREPO.export_xml(mf)
+        Finally
+            mf.Close()
+        End Try
         ObjManager.update_save_button()
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
