@@ -90,8 +90,9 @@ Public Class Compiler
             c += 1
             RaiseEvent Increase(GetMess(33), c)
             saveHEXSRC()
+            saveHEXDAB()
 
-            ' Runs after the PE, ADDR and SRC files are written.
+            ' Runs after the PE, ADDR, SRC and DAB files are written.
             UpdateListaBinari() 'memorizza i bin in ObjManager..x UpLoad
 
             c += 1
