@@ -359,6 +359,7 @@ Public Class K1CFG_CTL
             Dim ki As Integer = (CType(Val(kmnuDelKey.Tag.ToString.ToCharArray.Last), Integer))
             Dim khead As tKey = meKBD.keys(ki)
             khead.DeleteKey()
+            meKBD.set_key(ki, khead)
             ProjMan.update_key_proj(khead, ki, meKBD.uniqueID)
             'modificato
             ObjManager.update_save_button()

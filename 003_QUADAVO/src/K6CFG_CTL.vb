@@ -588,6 +588,7 @@ Public Class K6CFG_CTL
         MsgBox(BEST_LIB.Funzioni.GetMess(140), MsgBoxStyle.Information)
 
         edit_key(ALL_KEY)
+        EnableEqualizer()
 
     End Sub
 
@@ -602,6 +603,7 @@ Public Class K6CFG_CTL
         ProjMan.update_key_proj(k, ard, meKBD.uniqueID)
 
         ObjManager.update_save_button()
+        EnableEqualizer()
         populate_tree()
         update_buttons()
 

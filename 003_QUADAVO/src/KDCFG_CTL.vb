@@ -445,6 +445,7 @@ Public Class KDCFG_CTL
         MsgBox(BEST_LIB.Funzioni.GetMess(140), MsgBoxStyle.Information)
 
         edit_key(ALL_KEY)
+        EnableEqualizer()
 
     End Sub
 
@@ -457,6 +458,7 @@ Public Class KDCFG_CTL
         ProjMan.update_key_proj(k, ard, meKBD.uniqueID)
 
         ObjManager.update_save_button()
+        EnableEqualizer()
         populate_tree()
         update_buttons()
 
