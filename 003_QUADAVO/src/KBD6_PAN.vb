@@ -120,11 +120,13 @@ Public Class KBD6_PAN
                 MessageBox.Show(GetMess(384), GetMess(385), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-            'rimuovo dalla master list e dalle liste dei vari bus
-            ProjMan.remove_ex_pack_miu_config(tempKEY.exPACK, mius)
         Next
 
         If MsgBox(GetMess(103), MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            For i As Integer = 0 To (meKBD.keys.Count - 1)
+                'rimuovo dalla master list e dalle liste dei vari bus
+                ProjMan.remove_ex_pack_miu_config(meKBD.keys(i).exPACK, mius)
+            Next
             ProjMan.kbd_from_project -= meKBD 'la funzione controlla se kbd.pack e' uguale...altrimenti non lo elimina
             ObjManager.remove_kbd_pan(meKBD)
             ObjManager.update_save_button()

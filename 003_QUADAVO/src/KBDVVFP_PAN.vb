@@ -93,10 +93,12 @@ Public Class KBDVVFP_PAN
                 MessageBox.Show(BEST_LIB.Funzioni.GetMess(384), BEST_LIB.Funzioni.GetMess(385), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
-            ProjMan.remove_ex_pack_miu_config(key.exPACK, mius)
         Next
 
         If MsgBox(BEST_LIB.Funzioni.GetMess(103), MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            For z As Integer = 0 To meKBD.keys.Count - 1
+                ProjMan.remove_ex_pack_miu_config(meKBD.keys(z).exPACK, mius)
+            Next
             ProjMan.kbd_from_project -= meKBD
             ObjManager.remove_kbd_pan(meKBD)
             ObjManager.update_save_button()
