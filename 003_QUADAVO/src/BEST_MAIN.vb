@@ -196,7 +196,12 @@ Public Class BEST_MAIN
         ' A new keyboard goes on bus 0 at the first free address.
         Dim newKBD As New kbd.tKBD(CType(CType(sender, ToolStripItem).Tag, BEST_H.KbdType))
         newKBD.bus = "0"
-        newKBD.id = CStr(ProjMan.get_valid_kbd_addresses(0, 0)(0))
+        Dim freeIDs As List(Of Integer) = ProjMan.get_valid_kbd_addresses(0, 0)
+        If freeIDs.Count = 0 Then
+            MsgBox(GetMess(117), MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        newKBD.id = CStr(freeIDs(0))
         ProjMan.update_kbd_proj(newKBD)
         ObjManager.create_kbd_pan(newKBD, My.Settings.smallIcons)
         ObjManager.populate_tree()
