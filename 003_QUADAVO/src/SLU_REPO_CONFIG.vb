@@ -83,7 +83,7 @@ Public Class SLU_REPO_CONFIG
           Catch ex As Exception
           End Try
           Dim encodedFILE As New FileInfo(outWAV)
-          fmt.get_wave_params(encodedFILE)
+          If encodedFILE.Exists Then fmt.get_wave_params(encodedFILE)
           If fmt.validate(BEST_H.WAVETYPE.SLU) Then
             add_new_file(outWAV)
           Else

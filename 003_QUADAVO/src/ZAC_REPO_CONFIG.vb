@@ -56,6 +56,10 @@ Public Class ZAC_REPO_CONFIG
                 ' before it is added.
                 If Not String.IsNullOrEmpty(meZACREPO.seek_id_by_mnemokey(mnk)) Then mnk &= System.DateTime.Now.Millisecond.ToString
                 lastID = meZACREPO.valid_id
+                If lastID < 0 Then
+                    MsgBox(BEST_LIB.Funzioni.GetMess(117), MsgBoxStyle.Critical)
+                    Exit For
+                End If
                 meZACREPO.add(mnk, lastID, BEST_H.txOption.FREQUENCES)
                 zacid = lastID.ToString.PadLeft(3, "0") & ".zac"
                 IO.File.WriteAllBytes(IO.Path.Combine(BEST_LIB.Funzioni.repoSLUInfo.FullName, zacid), zacsRC)
