@@ -54,7 +54,7 @@ Public Class SACCFG_CTL
         ' Master address is fakeBus minus its last character, plus its third colon field less one,
         ' e.g. "1:2:5" gives "1:2:4"; fakeBus needs at least three colon fields with a numeric
         ' third, or this throws.
-        meSAC.slotZac = meSAC.fakeBus.Remove(meSAC.fakeBus.Length - 1, 1) & (CInt(meSAC.fakeBus.Split(":")(2)) - 1).ToString()
+        meSAC.slotZac = meSAC.fakeBus.Remove(meSAC.fakeBus.LastIndexOf(":"c) + 1) & (CInt(meSAC.fakeBus.Split(":")(2)) - 1).ToString()
         SAC_ZAC_LAB.Text = Funzioni.labelZAC & " master: " & meSAC.slotZac
         LoadAutoVolRadioBut()
     End Sub

@@ -119,7 +119,7 @@ Public Class SLU_REPO_CONFIG
 
                     Dim FFtmpFILE As New IO.FileInfo(FFnewFILE)
 
-                    fmtWF.get_wave_params(FFtmpFILE)
+                    If FFtmpFILE.Exists Then fmtWF.get_wave_params(FFtmpFILE)
                     If fmtWF.validate(WAVETYPE.wfSLU) Then
                         add_new_file(FFnewFILE)
                     Else
@@ -185,9 +185,10 @@ Public Class SLU_REPO_CONFIG
         oFile = oDir.ParseName(Path.GetFileName(filename))
 
         Dim dtDETAILS As Object = oDir.GetDetailsOf(oFile, 27)
-        ' A value such as "00:00:12" gives 12 seconds. An empty or unparsable value throws here,
-        ' before the repository is changed.
-        Dim tF32AudioLen As Double = TimeSpan.Parse(dtDETAILS).TotalSeconds
+        ' A value such as "00:00:12" gives 12 seconds. An empty or unparsable value gives 0.
+        Dim tSpan As TimeSpan
+        If Not TimeSpan.TryParse(CStr(dtDETAILS), tSpan) Then tSpan = TimeSpan.Zero
+        Dim tF32AudioLen As Double = tSpan.TotalSeconds
 
         meSLUREPO.add(tSyMnemoKey, tI8ValidID, tF32AudioLen)
 
@@ -280,6 +281,10 @@ Public Class SLU_REPO_CONFIG
                     If Not String.IsNullOrEmpty(meSLUREPO.seek_id_by_mnemokey(tsyMNEMOKEY)) Then tsyMNEMOKEY += Now.Millisecond.ToString
 
                     i32ValidID = meSLUREPO.valid_id
+                    If i32ValidID < 0 Then
+                        MsgBox(GetMess(117), MsgBoxStyle.Critical)
+                        Exit For
+                    End If
                     ' Imported entries get a fresh local id and an audio length of 0. The file is
                     ' copied under that id's name.
                     meSLUREPO.add(tsyMNEMOKEY, i32ValidID, 0)

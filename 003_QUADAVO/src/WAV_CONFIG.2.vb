@@ -162,6 +162,8 @@ Public Class WAV_CONFIG
          ProjMan.save_project(projectFILE.FullName)
          myEdRepo.Dispose()
 
+      Else
+         myEdRepo.Dispose()
       End If
 
       If res = Windows.Forms.DialogResult.Retry Then

@@ -405,6 +405,9 @@ Public Class objects
 
             ' Only one editor is shown at a time. Nodes whose names match no branch below, such as
             ' the keyboard bus branches, just leave the panel empty.
+            Do While Me.ObjectCtl.Controls.Count > 0
+                Me.ObjectCtl.Controls(0).Dispose()
+            Loop
             Me.ObjectCtl.Controls.Clear()
 
             If (selNode.Name = "SLU") Then

@@ -153,7 +153,7 @@ Public Class ZAC_REPO_CONFIG
                 ' Whether or not ffmpeg ran, the output file is checked again, and only a valid
                 ' result is added.
                 Dim f As New FileInfo(destF)
-                wavPar.get_wave_params(f)
+                If f.Exists Then wavPar.get_wave_params(f)
 
                 If wavPar.validate(WAVETYPE.MESSAGE) Then
                     add_new_file(destF)
