@@ -173,6 +173,11 @@ Public Class KeyboardTests
     <Test, Timeout(60000)>
     Public Sub TreeEditsReachThePanelAndItsDialog()
         Dim k As kbd.tKBD = new_kbd(KbdType.KBD6, "2")
+        Dim key As New kbd.tKey
+        key.type = KeyType.MIC_KEY
+        key.exPACK.init_pack(PackType.SOUND_PACKET, False)
+        k.set_key(0, key)
+        ProjMan.update_kbd_proj(k)
         open_main()
         ' the tree's editor renames and moves the keyboard
         Dim tree As TreeView = Fld(main, "LIST_TREE")
@@ -195,6 +200,14 @@ Public Class KeyboardTests
         Assert.AreEqual("Direzione", shown)
         Assert.AreEqual("Direzione", ProjMan.get_kbd(k.uniqueID).name)
         Assert.AreEqual("30", ProjMan.get_kbd(k.uniqueID).id)
+
+        ' a key deleted in the tree's editor stays deleted after its OK
+        tree.SelectedNode = tree_node(k)
+        c = Child(Of K6CFG_CTL)(CType(Fld(main, "OBJ_CFG"), Panel))
+        CType(Fld(c, "kmnuDelKey"), ToolStripItem).Tag = "KEY0"
+        Click(c, "kmnuDelKey")
+        Click(c, "KBD_OK_BUT")
+        Assert.AreEqual(KeyType.NONE, ProjMan.get_kbd(k.uniqueID).keys(0).type)
     End Sub
 
     <Test, Timeout(60000)>
@@ -258,6 +271,13 @@ Public Class KeyboardTests
         Assert.IsNotNull(pan(kept))
         Assert.IsTrue(ProjMan.kbds.Any(Function(x) x.uniqueID = kept.uniqueID))
 
+        ' answering No keeps the keyboard and its MIU outputs
+        Ui.AnswerBoxes(DialogResult.No)
+        Click(pan(k), "EliminaToolStripMenuItem")
+        Assert.IsNotNull(pan(k))
+        Assert.AreEqual(3, ProjMan.miu(0).used_out_mask)
+
+        Ui.AnswerBoxes(DialogResult.Yes)
         Click(pan(k), "EliminaToolStripMenuItem")
 
         Assert.IsNull(pan(k))

@@ -186,6 +186,8 @@ Public Class ProgramTests
         ' DAB entry 12 points at destination 0, the others are unused
         CollectionAssert.AreEqual(New Byte() {0, 0, 0, 0}, row(bin("tabDAB"), 4, 12))
         CollectionAssert.AreEqual(New Byte() {0, 0, &HFF, &HFF}, row(bin("tabDAB"), 4, 11))
+        ' the DAB rows are read back with the other tables for the next compile
+        Assert.AreEqual(1000, ObjManager.get_file_dab().Count)
     End Sub
 
     <Test, Timeout(120000)>

@@ -156,6 +156,21 @@ Public Class UnitTests
                               End Sub)
         Raise(e3, "OnDoubleClick")
         Assert.IsTrue(ProjMan.get_ecu(1).hasBCK)
+        ' a ZAC edited from the unit's dialog to control the amplifier switches the spare one on
+        Answer(Of ZAC_CONFIG)(Sub(f) Click(Child(Of ZACCFG_CTL)(f), "OK_BUT"))
+        slot_menu(e2, 2, "slotZACA")
+        Answer(Of ECU_CONFIG)(Sub(f)
+                                  Dim c As ECUCFG_CTL = Child(Of ECUCFG_CTL)(f)
+                                  Answer(Of ZAC_CONFIG)(Sub(z)
+                                                            Dim zc As ZACCFG_CTL = Child(Of ZACCFG_CTL)(z)
+                                                            CType(Fld(zc, "AMP_CTRL"), CheckBox).Checked = True
+                                                            Click(zc, "OK_BUT")
+                                                        End Sub)
+                                  c.edit_zac(2, False)
+                                  Click(c, "OK_BUT")
+                              End Sub)
+        Raise(e2, "OnDoubleClick")
+        Assert.IsTrue(ProjMan.get_ecu(0).hasBCK)
 
         Ui.AnswerBoxes(DialogResult.Yes)
         Click(e2, "DELETE_BUT")           ' not the last unit
