@@ -120,7 +120,7 @@ Public Class ProgramTests
         Return table.Skip(i * len).Take(len).ToArray()
     End Function
 
-    ' ---------------------------------------------------------------- issue 5: start and project window
+    ' ---------------------------------------------------------------- start and project window
 
     <Test, Timeout(60000)>
     Public Sub NewProjectOpensTheProjectWindowThatSavesReopensAndReturnsToTheStart()
@@ -163,7 +163,7 @@ Public Class ProgramTests
         Assert.AreEqual(2, CType(Fld(w, "areaBAM"), Panel).Controls.Count)
     End Sub
 
-    ' ---------------------------------------------------------------- issue 6: device jobs
+    ' ---------------------------------------------------------------- device jobs
 
     <Test, Timeout(60000)>
     Public Sub CompileWritesTheRowsOfTheProject()
