@@ -105,9 +105,9 @@ Public Class USB_CTL
         End If
         ' Byte 0 of the raw report is skipped, so Recv must return at least 65 bytes or Array.Copy
         ' throws.
-        Array.Copy(CType(rawData, Array), 1, CType(data, Array), 0, 64)
-        Array.Copy(CType(data, Array), 0, CType(cmd, Array), 0, 2)
-        Array.Copy(CType(data, Array), 2, CType(dataOnly, Array), 0, 62)
+        Array.Copy(rawData, 1, data, 0, 64)
+        Array.Copy(data, 0, cmd, 0, 2)
+        Array.Copy(data, 2, dataOnly, 0, 62)
 
         ' The status comes from the first two reply bytes, in the same byte order as convCMD.
         If TSTeq(cmd, convCMD(ID_CMD_OK)) Then
@@ -139,7 +139,7 @@ Public Class USB_CTL
         ReDim txBuffer(62)
         ' Data longer than 63 bytes is cut off; shorter data leaves the rest of the buffer zero.
         Dim i As Integer = Math.Min(txData.Length, txBuffer.Length)
-        Array.Copy(CType(txData, Array), 0, CType(txBuffer, Array), 0, i)
+        Array.Copy(txData, 0, txBuffer, 0, i)
 
         Call USB_Lib.Terminal.Send(ID_CMD, txBuffer)
         Call wdSTART()
