@@ -305,11 +305,11 @@ Public Class SLU_REPO_CONFIG
             Dim tsyFNAME As String = FILE_LIST.SelectedItem.ToString
             ' Entries that are not yet synced have no repository file, so playback falls back to
             ' the source path stored in the queue.
-            Dim tuixtemp = repoSLUInfo.FullName & meSLUREPO.seek_id_by_mnemokey(tsyFNAME) & ".slu"
-            If Not IO.File.Exists(tuixtemp) Then
-                For Each tuixfFILE As Object In pathQueue
-                    If meSLUREPO.seek_id_by_mnemokey(tsyFNAME) = tuixfFILE.id Then
-                        tuixtemp = tuixfFILE.path
+            Dim playPATH = repoSLUInfo.FullName & meSLUREPO.seek_id_by_mnemokey(tsyFNAME) & ".slu"
+            If Not IO.File.Exists(playPATH) Then
+                For Each queuedFILE As Object In pathQueue
+                    If meSLUREPO.seek_id_by_mnemokey(tsyFNAME) = queuedFILE.id Then
+                        playPATH = queuedFILE.path
                         Exit For
                     End If
                 Next
@@ -317,7 +317,7 @@ Public Class SLU_REPO_CONFIG
 
             ' Stop comes first so a sound that is still playing is replaced, not overlapped.
             PlaySound.Stop()
-            PlaySound.SoundLocation = tuixtemp
+            PlaySound.SoundLocation = playPATH
             PlaySound.Load()
             PlaySound.Play()
         Catch ex As Exception

@@ -48,10 +48,10 @@ Public Class SLU_REPO_CONFIG
       .CheckFileExists = True
       .CheckPathExists = True
       If .ShowDialog = Windows.Forms.DialogResult.OK Then
-        Dim selectdeFILE As New FileInfo(.FileName)
+        Dim selectedFILE As New FileInfo(.FileName)
 
         Dim fmt As Strutture.WaveFormat
-        fmt.get_wave_params(selectdeFILE)
+        fmt.get_wave_params(selectedFILE)
         If fmt.validate(BEST_H.WAVETYPE.SLU) Then
           add_new_file(.FileName)
         Else
