@@ -247,20 +247,20 @@ Public Class ECU_PAN
 
 
                 If TypeOf mEECU.slot(cur_index) Is zac.tZAC Then
-                    Dim zicoz As zac.tZAC = CType(mEECU.slot(cur_index), zac.tZAC)
-                    .Text = zicoz.name
+                    Dim zacCARD As zac.tZAC = CType(mEECU.slot(cur_index), zac.tZAC)
+                    .Text = zacCARD.name
 
                 ElseIf TypeOf mEECU.slot(cur_index) Is sac.tSAC Then
-                    Dim sicoz As sac.tSAC = CType(mEECU.slot(cur_index), sac.tSAC)
-                    .Text = sicoz.name
+                    Dim sacCARD As sac.tSAC = CType(mEECU.slot(cur_index), sac.tSAC)
+                    .Text = sacCARD.name
 
                 ElseIf TypeOf mEECU.slot(cur_index) Is mml.tMML Then
-                    Dim micoz As mml.tMML = CType(mEECU.slot(cur_index), mml.tMML)
-                    .Text = micoz.name
+                    Dim mmlCARD As mml.tMML = CType(mEECU.slot(cur_index), mml.tMML)
+                    .Text = mmlCARD.name
 
                 ElseIf TypeOf mEECU.slot(cur_index) Is miu.tMIU Then
-                    Dim uicoz As miu.tMIU = CType(mEECU.slot(cur_index), miu.tMIU)
-                    .Text = uicoz.name
+                    Dim miuCARD As miu.tMIU = CType(mEECU.slot(cur_index), miu.tMIU)
+                    .Text = miuCARD.name
 
                 Else
                     .Text = GetMess(Cod_Mss.SLOT_VUOTO)

@@ -31,9 +31,9 @@ Public Class LOG_CFG
                 Dim rsp(31) As Byte
                 Buffer.BlockCopy(UsbManager.usb_rx_data, 2, rsp, 0, 32)
 
-                Dim lenta(31) As Byte
-                Buffer.BlockCopy(rsp, 0, lenta, 0, 32)
-                Dim l_log As New tLog(lenta)
+                Dim logREC(31) As Byte
+                Buffer.BlockCopy(rsp, 0, logREC, 0, 32)
+                Dim l_log As New tLog(logREC)
                 add_log_nuovo(i, 0, l_log)
 
             Else

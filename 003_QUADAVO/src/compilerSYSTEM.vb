@@ -324,13 +324,13 @@ Module compilerSYSTEM
 	''' </summary>
 	Function convAUTH() As Byte()
 		Dim autharr As Byte() = New Byte(15) {}
-		Dim ddd1 As UShort = New UShort
-		Dim ddd2 As UShort = New UShort
+		Dim pwd2 As UShort = New UShort
+		Dim pwd3 As UShort = New UShort
 
-		ddd1 = CType(BEST_LIB.Funzioni.ProjMan.pwd_2, UInt16)
-		ddd2 = CType(BEST_LIB.Funzioni.ProjMan.pwd_3, UInt16)
-		Array.Copy(BitConverter.GetBytes(ddd1), 0, autharr, 0, 2)
-		Array.Copy(BitConverter.GetBytes(ddd2), 0, autharr, 2, 2)
+		pwd2 = CType(BEST_LIB.Funzioni.ProjMan.pwd_2, UInt16)
+		pwd3 = CType(BEST_LIB.Funzioni.ProjMan.pwd_3, UInt16)
+		Array.Copy(BitConverter.GetBytes(pwd2), 0, autharr, 0, 2)
+		Array.Copy(BitConverter.GetBytes(pwd3), 0, autharr, 2, 2)
 		Return autharr
 	End Function
 	Function convEXP(ByVal n As Integer) As Byte()
