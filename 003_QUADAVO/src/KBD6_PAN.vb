@@ -115,8 +115,8 @@ Public Class KBD6_PAN
     Private Sub EliminaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminaToolStripMenuItem.Click
         For i As Integer = 0 To (meKBD.keys.Count - 1)
             Dim tempKEY As kbd.tKey = meKBD.keys(i)
-            ' A key of type 7 or 8 stops the deletion before the user is asked to confirm.
-            If tempKEY.type = 7 Or tempKEY.type = 8 Then
+            ' An ETH or CMD key stops the deletion before the user is asked to confirm.
+            If tempKEY.type = KeyType.ETH_KEY Or tempKEY.type = KeyType.CMD_KEY Then
                 MessageBox.Show(GetMess(384), GetMess(385), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub
             End If
