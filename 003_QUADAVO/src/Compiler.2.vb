@@ -90,10 +90,6 @@ Public Class Compiler
             c += 1
             RaiseEvent Increase(GetMess(33), c)
             saveHEXSRC()
-            saveHEXDAB()
-
-            ' Runs after the PE, ADDR, SRC and DAB files are written.
-            UpdateListaBinari() 'memorizza i bin in ObjManager..x UpLoad
 
             c += 1
             RaiseEvent Increase(GetMess(34), c)
@@ -110,6 +106,9 @@ Public Class Compiler
             c += 1
             RaiseEvent Increase(GetMess(37), c)
             saveHEXDAB() 'creato in analyze dab
+
+            ' Runs after the PE, ADDR, SRC and DAB files are written.
+            UpdateListaBinari() 'memorizza i bin in ObjManager..x UpLoad
 
             c += 1
             RaiseEvent Increase(GetMess(38), c)

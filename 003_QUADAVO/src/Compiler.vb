@@ -130,11 +130,6 @@ Public Class Compiler
             RaiseEvent Increase(GetMess(33), k)
 
             saveHEXSRC()
-            saveHEXDAB()
-
-            ' Reads back the .bin files written above, so it must follow saveHEXPEX, saveHEXADDR,
-            ' saveHEXSRC and saveHEXDAB.
-            UpdateListaBinari()
 
             k += 1
             RaiseEvent Increase(GetMess(34), k)
@@ -156,6 +151,10 @@ Public Class Compiler
             RaiseEvent Increase(GetMess(37), k)
 
             saveHEXDAB()
+
+            ' Reads back the .bin files written above, so it must follow saveHEXPEX, saveHEXADDR,
+            ' saveHEXSRC and saveHEXDAB.
+            UpdateListaBinari()
 
             k += 1
             RaiseEvent Increase(GetMess(38), k)
