@@ -187,7 +187,7 @@ Public Class SLU_REPO_CONFIG
         Dim dtDETAILS As Object = oDir.GetDetailsOf(oFile, 27)
         ' A value such as "00:00:12" gives 12 seconds. An empty or unparsable value gives 0.
         Dim tSpan As TimeSpan
-        If Not TimeSpan.TryParse(CStr(dtDETAILS), tSpan) Then tSpan = TimeSpan.Zero
+        TimeSpan.TryParse(CStr(dtDETAILS), tSpan)
         Dim tF32AudioLen As Double = tSpan.TotalSeconds
 
         meSLUREPO.add(tSyMnemoKey, tI8ValidID, tF32AudioLen)

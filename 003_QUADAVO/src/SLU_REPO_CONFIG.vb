@@ -143,7 +143,7 @@ Public Class SLU_REPO_CONFIG
     ' The shell detail string is parsed as a TimeSpan, e.g. "00:00:12" gives 12 seconds. An empty
     ' or unparsable detail gives length 0.
     Dim lenSPAN As TimeSpan
-    If Not TimeSpan.TryParse(strFileName, lenSPAN) Then lenSPAN = TimeSpan.Zero
+    TimeSpan.TryParse(strFileName, lenSPAN)
     Dim lenSECOND = lenSPAN.TotalSeconds
     meSLUREPO.add(my_mnekey, meID, lenSECOND)
 
