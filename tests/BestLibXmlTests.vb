@@ -113,6 +113,12 @@ Public Class BestLibXmlTests
         Assert.IsFalse(r.msg_1.enable)
         Assert.AreEqual({3, 5, -1}, {r.settings.line_test_window, r.settings.line_fail_threshold, r.settings.line_v})
         StringAssert.Contains("<BUS0_1_5><Type>ZAC</Type>", xml)
+
+        ' the SAC in the slot to the right of the ZAC is the one handed back
+        back.slot.Add(6, New sac.tSAC With {.name = "Musica"})
+        Dim right As New sac.tSAC
+        back.GetNextSAC(right, 5)
+        Assert.AreEqual("Musica", right.name)
     End Sub
 
     <Test>

@@ -366,7 +366,9 @@ Public Class KeyboardTests
         open_main()
         Ui.AnswerBoxes(DialogResult.Yes)
         Dim listed As Object()
+        Dim editable As Boolean
         Ui.WhenShown(Of DIAL_SEL)(Sub(f) Later(f, Sub()
+                                                      editable = Fld(f, "EDIT_BUT").Enabled Or Fld(f, "DEL_BUT").Enabled
                                                       Click(f, "NEW_BUT")
                                                       Dim lst As ListBox = Fld(f, "SEL_LST")
                                                       listed = lst.Items.Cast(Of Object).ToArray
@@ -385,6 +387,7 @@ Public Class KeyboardTests
                                   End Sub)
         Click(main, "DIAL_BUT")
 
+        Assert.IsFalse(editable, "nothing is selected when the list opens")
         Assert.IsTrue(stored.isUsed)
         StringAssert.StartsWith(zone & " - ", stored.dest)
         Assert.AreEqual(zone, stored.addr)

@@ -50,11 +50,11 @@ Public Module slu
         End Function
         Public Sub GetNextSAC(ByRef Sac As sac.tSAC, ByVal SlotINT As Integer)
             Dim AMML As Boolean
-            ' Sac is left unchanged when SlotINT is 7.
+            ' Sac is left unchanged when SlotINT is 7 or the card to its right is not a SAC.
             If RightSlotIsEmpty(SlotINT, AMML) Then
                 Sac.name = ""
             Else
-                If AMML Then Sac = CType(slot(SlotINT + 1), sac.tSAC)
+                If TypeOf slot(SlotINT + 1) Is sac.tSAC Then Sac = CType(slot(SlotINT + 1), sac.tSAC)
             End If
         End Sub
         Public Sub GetNextMML(ByRef Mml As mml.tMML, ByVal SlotINT As Integer)

@@ -281,6 +281,9 @@ Partial Class COMPROGRAM_MAN
 
                 Case "tabSLU"
                     updatebar = store_tab(compilerLIB.tabSLU, tempdatfiles, True)
+                    If Not updatebar Then
+                        Return compilerLIB.tabSLU.tabLAB
+                    End If
 
                 Case "tabPE"
                     updatebar = store_tab(compilerLIB.tabPE, tempdatfiles, True)

@@ -8,6 +8,8 @@ Public Class DIAL_SEL
     Sub New()
         InitializeComponent()
         populate_list()
+        ' Nothing is selected yet, so edit and delete start disabled.
+        sel_sel()
     End Sub
 
     Sub populate_list()

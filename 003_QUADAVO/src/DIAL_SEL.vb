@@ -11,6 +11,8 @@ Public Class DIAL_SEL
         InitializeComponent()
 
         populate_list()
+        ' Nothing is selected yet, so edit and delete start disabled.
+        sel_sel()
     End Sub
 
     Sub populate_list()
